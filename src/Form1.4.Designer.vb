@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LstOutbox As System.Windows.Forms.ListView
+    Friend WithEvents clmOutboxMobileno As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmOutboxMessage As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmOutboxSentdate As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmOutboxStatus As System.Windows.Forms.ColumnHeader
+    Friend WithEvents txtOutbox As System.Windows.Forms.TextBox
+    Friend WithEvents tsOutboxSub As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsTo As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsCharacters As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsOptions As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents pnlImpContacts As System.Windows.Forms.Panel
+    Friend WithEvents lstImpContacts As System.Windows.Forms.ListView
+    Friend WithEvents pnlMessages As System.Windows.Forms.Panel
+    Friend WithEvents tablayoutPnlMessages As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel5 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsMsgAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMsgEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMsgDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lstMsgGrp As System.Windows.Forms.ListView
+    Friend WithEvents clmGroups As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmTemplates As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel6 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsMsgGrpAdd As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMsgGrpEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsMsgGrpDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents lstMsg As System.Windows.Forms.ListView
+    Friend WithEvents Templates As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader12 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportContactsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportContactsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContactsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MessagesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComposeSMSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DynamicSMSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OutboxToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DevicesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoResponseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ScheduleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SignatureToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

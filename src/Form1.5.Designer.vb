@@ -1,0 +1,67 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DeviceSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpContentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProductHomepageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutDrariTo2012ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsHeader As System.Windows.Forms.ToolStrip
+    Friend WithEvents pnlReports As System.Windows.Forms.Panel
+    Friend WithEvents btnRptsubmit As System.Windows.Forms.Button
+    Friend WithEvents ToolStrip6 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel10 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsbtnRptExport As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SplitContainer3 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lv1 As System.Windows.Forms.ListView
+    Friend WithEvents clmSno As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmDate As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmRecepient As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmMessage As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmsentStatus As System.Windows.Forms.ColumnHeader
+    Friend WithEvents clmGroup As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblOptions As System.Windows.Forms.Label
+    Friend WithEvents lblCharacters As System.Windows.Forms.Label
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents txtMessage As System.Windows.Forms.TextBox
+    Friend WithEvents dtpTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents pnlRetryFailed As System.Windows.Forms.Panel
+    Friend WithEvents tsRetryFailed As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel11 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsbtnRsendNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnRabort As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SplitContainer4 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lvR As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader13 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader14 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader15 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader16 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader17 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader18 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents txtRetryMessage As System.Windows.Forms.TextBox
+    Friend WithEvents lblRetryOptions As System.Windows.Forms.Label
+    Friend WithEvents lblRetryCharacters As System.Windows.Forms.Label
+    Friend WithEvents lblRetryTo As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents pnlDynamicSMS As System.Windows.Forms.Panel
+    Friend WithEvents splitCntDynamiSMS As System.Windows.Forms.SplitContainer
+    Friend WithEvents tsDynamicSMS As System.Windows.Forms.ToolStrip
+    Friend WithEvents lvXls As System.Windows.Forms.ListView
+    Friend WithEvents ListView4 As System.Windows.Forms.ListView
+    Friend WithEvents tslblDynamicSMS As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents tsbtnBrowse As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RetryFailedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tslblSignal As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents timerSignal As System.Windows.Forms.Timer
+
+End Class

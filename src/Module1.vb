@@ -1,0 +1,310 @@
+Imports System.Text
+Imports System.IO
+Module Module1
+
+    Public strTempid, lsNO, lssms As String
+    Private Declare Function GetPrivateProfileString Lib "kernel32.dll" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As Int32, ByVal lpFileName As String) As Integer
+    Private Declare Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Public sItmname As String
+    Public sSubitem As String
+    Public sSubitem2 As String
+    Public sSubitem3 As String
+    Public sSubitem4 As String
+    Public sSubitem5 As String
+    Public sSubitem6 As String
+    Public iItmIND As Integer
+    Public ssOperation As String
+    Public sEnvPath As String
+    Public Cnn As OleDb.OleDbConnection
+    Public sConnString, sImpmsg As String
+    Public strailString As String
+    Public sRegtoStr, sIdentify As String
+    Public msgOperation As String
+    Public Sub DBCon()
+        sConnString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & sEnvPath & "\" & "drariTo2013\DATA.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        Cnn = New OleDb.OleDbConnection(sConnString)
+
+        Try
+            Cnn.Open()
+
+        Catch exp As Exception
+        End Try
+
+    End Sub
+
+
+    Public Sub lpLOADCONTACTS(ByVal Ctrl As ListView, Optional ByVal sCategory As String = "")
+        Dim lstItem As New ListViewItem
+        Dim lstItem1 As New ListViewItem
+        Dim oDBCmd As New OleDb.OleDbCommand
+        Dim myDataReader As OleDb.OleDbDataReader
+        Dim sCmd As String
+
+        Ctrl.Items.Clear()
+
+        If sCategory = "" Then
+
+            sCmd = "SELECT NAME,CUSTOMERCATE,STREET1,STREET2,CITY,PIN,MOBILENO FROM CUSTOMERMASTERGENERAL ORDER BY NAME ASC"
+        Else
+            sCmd = "SELECT NAME,CUSTOMERCATE,STREET1,STREET2,CITY,PIN,MOBILENO FROM CUSTOMERMASTERGENERAL WHERE cUSTOMERCATE=? ORDER BY NAME ASC"
+
+        End If
+        Try
+            Call DBCon()
+            oDBCmd = New OleDb.OleDbCommand(sCmd, Cnn)
+            If sCategory <> "" Then oDBCmd.Parameters.AddWithValue("?", sCategory)
+            myDataReader = oDBCmd.ExecuteReader()
+            If myDataReader.HasRows Then
+                Do While myDataReader.Read()
+                    lstItem = Ctrl.Items.Add(myDataReader.Item("NAME"))
+                    lstItem.SubItems.Add(myDataReader.Item("MOBILENO"))
+                    lstItem.SubItems.Add(myDataReader.Item("CUSTOMERCATE"))
+                    lstItem.SubItems.Add(myDataReader.Item("STREET1"))
+                    lstItem.SubItems.Add(myDataReader.Item("STREET2"))
+                    lstItem.SubItems.Add(myDataReader.Item("CITY"))
+                    lstItem.SubItems.Add(myDataReader.Item("PIN"))
+
+                Loop
+            End If
+            myDataReader.Close()
+            oDBCmd.Dispose()
+        Catch exp As Exception
+
+        End Try
+
+    End Sub
+    Public Sub lpLOADCNTGRP(ByVal Ctrl As ListView)
+        Dim lstItem As New ListViewItem
+        Dim lstItem1 As New ListViewItem
+        Dim oDBCmd As New OleDb.OleDbCommand
+        Dim oDBCmnd1 As New OleDb.OleDbCommand
+        Dim myDataReader, myDataReader1 As OleDb.OleDbDataReader
+
+        Dim clnh As ColumnHeader
+        clnh = New ColumnHeader
+        Ctrl.Items.Clear()
+
+        Try
+            Call DBCon()
+            oDBCmd = New OleDb.OleDbCommand("SELECT cATEGORY FROM cUSTOMERCATEGORYMASTER ", Cnn)
+            myDataReader = oDBCmd.ExecuteReader()
+            If myDataReader.HasRows Then
+                Do While myDataReader.Read()
+
+                    lstItem = Ctrl.Items.Add(myDataReader.Item("cATEGORY"))
+
+                    oDBCmnd1 = New OleDb.OleDbCommand("SELECT COUNT(nAME) AS X FROM cUSTOMERMASTERGENERAL WHERE cUSTOMERCATE=?", Cnn)
+                    oDBCmnd1.Parameters.AddWithValue("?", myDataReader.Item("cATEGORY"))
+                    myDataReader1 = oDBCmnd1.ExecuteReader()
+                    If myDataReader1.HasRows Then
+                        myDataReader1.Read()
+                        If myDataReader1.Item("X") > 0 Then
+                            lstItem.SubItems.Add(myDataReader1.Item("X"))
+                        Else
+                            lstItem.SubItems.Add("-")
+                        End If
+
+                        oDBCmnd1.Dispose()
+                        myDataReader1.Close()
+                    End If
+
+                Loop
+            End If
+            myDataReader.Close()
+            oDBCmd.Dispose()
+        Catch exp As Exception
+        End Try
+
+    End Sub
+
+    Public Function lfRCountNEW(ByVal sELECTFIELD As String, ByVal tABLE As String, ByVal wHEREFIELD As String, Optional ByVal aNDFILED As String = "") As Long
+        Dim myTable As New DataSet
+        Dim myDataAdapter As OleDb.OleDbDataAdapter
+        Dim sSQL As String
+        sSQL = "SELECT " & sELECTFIELD & " FROM " & tABLE & " WHERE " & wHEREFIELD
+        Cnn = New OleDb.OleDbConnection(sConnString)
+        Cnn.Open()
+
+        myDataAdapter = New OleDb.OleDbDataAdapter(sSQL, Cnn)
+        myDataAdapter.Fill(myTable, "OLEDB Temp Table")
+        myDataAdapter.Dispose()
+        lfRCountNEW = myTable.Tables(0).Rows.Count
+    End Function
+
+    Public Sub lpLOADMSG(ByVal Ctrl As ListView, Optional ByVal sCategory As String = "")
+        Dim lstItem As New ListViewItem
+        Dim lstItem1 As New ListViewItem
+        Dim oDBCmd As New OleDb.OleDbCommand
+        Dim icount As Integer
+        Dim lRec As Long
+        icount = 1
+        Dim myDataReader As OleDb.OleDbDataReader
+        Dim sCmd As String
+
+        Ctrl.Items.Clear()
+
+        If sCategory = "" Then
+
+            sCmd = "SELECT MESSAGENAME,MESSAGECATEGORY FROM MESSAGEMASTER"
+        Else
+            sCmd = "SELECT MESSAGENAME,MESSAGECATEGORY FROM MESSAGEMASTER WHERE MESSAGECATEGORY=?"
+
+        End If
+        Try
+            Call DBCon()
+            oDBCmd = New OleDb.OleDbCommand(sCmd, Cnn)
+            If sCategory <> "" Then oDBCmd.Parameters.AddWithValue("?", sCategory)
+            myDataReader = oDBCmd.ExecuteReader()
+            If myDataReader.HasRows Then
+                lRec = lfRCountNEW("mESSAGENAME", "mESSAGEMASTER", "mESSAGENAME<>''")
+                Do While myDataReader.Read()
+
+                    lstItem = Ctrl.Items.Add(myDataReader.Item("MESSAGENAME"))
+                    lstItem.SubItems.Add(myDataReader.Item("MESSAGECATEGORY"))
+                    icount += 1
+                Loop
+            End If
+            myDataReader.Close()
+            oDBCmd.Dispose()
+        Catch exp As Exception
+        End Try
+
+    End Sub
+    Public Sub lpLOADMSGGRP(ByVal Ctrl As ListView)
+        Dim lstItem As New ListViewItem
+        Dim lstItem1 As New ListViewItem
+        Dim oDBCmd As New OleDb.OleDbCommand
+        Dim oDBCmnd1 As New OleDb.OleDbCommand
+        Dim myDataReader, myDataReader1 As OleDb.OleDbDataReader
+
+        Dim clnh As ColumnHeader
+        clnh = New ColumnHeader
+        Ctrl.Items.Clear()
+
+        Try
+            Call DBCon()
+            oDBCmd = New OleDb.OleDbCommand("SELECT cATEGORY FROM mESSAGECATEGORYMASTER ", Cnn)
+            myDataReader = oDBCmd.ExecuteReader()
+            If myDataReader.HasRows Then
+                Do While myDataReader.Read()
+
+                    lstItem = Ctrl.Items.Add(myDataReader.Item("cATEGORY"))
+
+                    oDBCmnd1 = New OleDb.OleDbCommand("SELECT COUNT(mESSAGENAME) AS X FROM mESSAGEMASTER WHERE mESSAGECATEGORY=?", Cnn)
+                    oDBCmnd1.Parameters.AddWithValue("?", myDataReader.Item("cATEGORY"))
+                    myDataReader1 = oDBCmnd1.ExecuteReader()
+                    If myDataReader1.HasRows Then
+                        myDataReader1.Read()
+                        If myDataReader1.Item("X") > 0 Then
+                            lstItem.SubItems.Add(myDataReader1.Item("X"))
+                        Else
+                            lstItem.SubItems.Add("-")
+                        End If
+
+                        oDBCmnd1.Dispose()
+                        myDataReader1.Close()
+                    End If
+
+                Loop
+            End If
+            myDataReader.Close()
+            oDBCmd.Dispose()
+        Catch exp As Exception
+        End Try
+
+    End Sub
+    Public Sub CloseCon()
+
+        If Cnn.State = ConnectionState.Open Then
+            Cnn.Close()
+        End If
+
+    End Sub
+    Public Function readINI(ByVal sSection As String, ByVal sKey As String, ByVal sFile As String) As String
+        Dim sRet As New StringBuilder(500)
+        Dim lpiStringDef As String
+        Dim nSize As Int32
+        Dim lRet As Int32
+        lpiStringDef = ""
+        nSize = sRet.Capacity
+        lRet = GetPrivateProfileString(sSection, sKey, lpiStringDef, sRet, nSize, sFile)
+
+        Return CStr(sRet.ToString)
+    End Function
+    Public Sub writeINI(ByVal sSection As String, ByVal sKey As String, ByVal sFile As String, ByVal sValue As String)
+
+        Dim lRet As Boolean
+        lRet = WritePrivateProfileString(sSection, sKey, sValue, sFile)
+    End Sub
+
+    Public Function lfWriteCSIDL()
+        Try
+            sEnvPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+            lfWriteCSIDL = sEnvPath
+        Catch exp As Exception
+            lfWriteCSIDL = False
+        End Try
+
+    End Function
+
+    Public Sub lpExistDir(ByVal sPath As String)
+        Try
+            If Directory.Exists(sPath & "\" & "drariTo2013") = True Then
+            Else
+                Dim MyDirectory As DirectoryInfo = Directory.CreateDirectory(sPath & "\" & "drariTo2013")
+            End If
+        Catch ex As Exception
+        End Try
+
+    End Sub
+    Public Function lfCall(ByVal sHDD As String, ByVal sPWD As String, ByVal sREGTO As String)
+        Dim strTemp As String
+        strTemp = AES_Encrypt(sHDD & Chr(94) & sREGTO, sPWD)
+        Return strTemp
+    End Function
+    Private Declare Function GetVolumeInformation Lib "Kernel32" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As System.Text.StringBuilder, ByVal nVolumeNameSize As Integer, ByRef lpVolumeSerialNumber As Integer, ByRef lpMaximumComponentLength As Integer, ByRef lpFileSystemFlags As Integer, ByVal lpFileSystemNameBuffer As System.Text.StringBuilder, ByVal nFileSystemNameSize As Integer) As Boolean
+    Public Function lpgetHdd()
+        Dim iHdd As Integer
+        Dim sGDD As String
+        Dim bBool As Boolean
+
+        Dim lpVolumeNameBuffer As New System.Text.StringBuilder(256)
+        Dim lpFileSystemNameBuffer As New System.Text.StringBuilder(256)
+
+        bBool = GetVolumeInformation(Environment.GetEnvironmentVariable("SystemDrive") & "\", lpVolumeNameBuffer, lpVolumeNameBuffer.Capacity, iHdd, 0, 0, lpFileSystemNameBuffer, lpFileSystemNameBuffer.Capacity)
+        sGDD = Math.Abs(iHdd).ToString
+        Return sAp & Chr(94) & sVe & Chr(94) & sGDD
+
+    End Function
+    Function AES_Encrypt(ByVal input As String, ByVal pass As String) As String
+        Dim AES As New System.Security.Cryptography.RijndaelManaged
+        Dim Hash_AES As New System.Security.Cryptography.MD5CryptoServiceProvider
+        Dim encrypted As String = ""
+        Try
+            Dim hash(31) As Byte
+            Dim temp As Byte() = Hash_AES.ComputeHash(System.Text.ASCIIEncoding.ASCII.GetBytes(pass))
+            Array.Copy(temp, 0, hash, 0, 16)
+            Array.Copy(temp, 0, hash, 15, 16)
+            AES.Key = hash
+            AES.Mode = Security.Cryptography.CipherMode.ECB
+            Dim DESEncrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateEncryptor
+            Dim Buffer As Byte() = System.Text.ASCIIEncoding.ASCII.GetBytes(input)
+            encrypted = Convert.ToBase64String(DESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+            Return encrypted
+        Catch ex As Exception
+        End Try
+        Return encrypted
+    End Function
+
+    Public Function Dec(ByRef strdata As String) As String
+        Dim sValue() As String = Nothing
+        Dim I As Integer
+        Dim BufferStr As String = Nothing
+        sValue = Split(strdata, ".")
+        For I = LBound(sValue) To UBound(sValue)
+            BufferStr = BufferStr + Chr((CInt("&h" & sValue(I)) / 11))
+        Next I
+        Dec = BufferStr
+    End Function
+
+End Module
