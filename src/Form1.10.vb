@@ -685,7 +685,7 @@ ErrHandler:
 
     Private Sub SetlvWReset() 'Clear the list view
         If lvR.InvokeRequired Then
-            lvR.Invoke(New Action(Of Object, Integer)(AddressOf d), New Object() {lvR, 1})
+            lvR.Invoke(New MethodInvoker(AddressOf SetlvWReset))
         Else
             lvR.Items.Clear()
         End If

@@ -13,10 +13,6 @@ Imports System.Runtime.InteropServices.Marshal
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Delegate Sub DelInitializePB(ByVal pMin As Integer, ByVal pMax As Integer, _
-          ByVal pStep As Integer, ByVal pValue As Integer, ByVal pText As String, _
-          ByVal pStyle As Integer)
-
     ''' <summary>
     ''' Queues the typed message as one GROUPMSG row per recipient, with STATUS FALSE and OPTION1
     ''' 'Outbox'. Nothing is sent here; lpSendOutbox sends the rows later.

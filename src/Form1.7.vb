@@ -83,13 +83,13 @@ Partial Public Class Form1
         Else
             If tsbtnFlash.Checked Then
                 lploadSimple()
-                t2 = New Thread(AddressOf lpSendSms)
+                t2 = New Thread(AddressOf lpSendFlash)
                 t2.IsBackground = True
                 tc = False
                 t2.Start(txtSMSRecipients.Text)
             Else
                 lploadSimple()
-                t2 = New Thread(AddressOf lpSendNrmSms)
+                t2 = New Thread(AddressOf lpSendSimple)
                 t2.IsBackground = True
                 tc = False
                 t2.Start(txtSMSRecipients.Text)

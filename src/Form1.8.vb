@@ -11,7 +11,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Object) As Integer
     ' Sending singel msg
     Private Function SendSingelFlash(ByVal sCellno As String) As Integer
 

@@ -253,6 +253,7 @@ Module Module1
             Else
                 Dim MyDirectory As DirectoryInfo = Directory.CreateDirectory(sPath & "\" & "drariTo2013")
             End If
+            If Not File.Exists(sPath & "\drariTo2013\DATA.mdb") Then File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DATA.mdb"), sPath & "\drariTo2013\DATA.mdb")
         Catch ex As Exception
         End Try
 

@@ -1,0 +1,3 @@
+Public Class EditCntGroup
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class EditMsgGroup
+    Inherits System.Windows.Forms.Form
+End Class

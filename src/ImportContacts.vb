@@ -1,0 +1,3 @@
+Public Class ImportContacts
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class NewContact
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Signature
+    Inherits System.Windows.Forms.Form
+End Class
