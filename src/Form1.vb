@@ -79,13 +79,6 @@ Partial Public Class Form1
     Dim imobCol As Integer  'index of Mobile Column
 
     ''' <summary>
-    ''' The Alias binds this declaration to the ANSI entry point by name. The DLL and entry point
-    ''' are only looked up on the first call, so a wrong name shows up then as
-    ''' EntryPointNotFoundException, not when the form loads.
-    ''' </summary>
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Int32, ByVal wMsg As Int32, ByVal wParam As Int32, ByRef lParam As Object) As Int32
-
-    ''' <summary>
     ''' Starts at 0, which is neither direction, so no scrolling happens until it is set.
     ''' </summary>
     Private mintScrollDirection As Integer  'postive for down, negative for up
