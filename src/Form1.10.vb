@@ -518,10 +518,7 @@ ErrHandler:
         sSubitem6 = ""
         iItmIND = Nothing
         On Error Resume Next 'Skip line if desired item is not available
-        sItmname = Convert.ToString(lvXls.Items(lRow))
-        iItmIND = InStr(sItmname, "{") 'End of group name
-        sItmname = Mid(sItmname, iItmIND + 1)
-        sItmname = Mid(sItmname, 1, Len(sItmname) - 1)
+        sItmname = lvXls.Items(lRow).Text
 
         sSubitem = lvXls.Items(lRow).SubItems(lCol).Text
 

@@ -300,10 +300,7 @@ Partial Public Class Form1
             Dim itm1 As Integer = lvhti.Item.SubItems.IndexOf(lvhti.SubItem)
             iItmIND = lvhti.Item.Index
             Dim itm As Integer = lvhti.Item.Index
-            sItmname = Convert.ToString(lstCnt.Items(iItmIND))
-            iItmIND = InStr(sItmname, "{", CompareMethod.Binary)
-            sItmname = Mid(sItmname, iItmIND + 1)
-            sItmname = Mid$(sItmname, 1, Len(sItmname) - 1)
+            sItmname = lstCnt.Items(iItmIND).Text
 
             ' This reads subitems 1 to 6, so rows need all seven columns in the order
             ' lstCntGrp_MouseDown adds them. A short row stops at the first missing subitem.
@@ -378,14 +375,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         mintSavedHoverIndex = mobjHoverItem.Index
-        ' ListViewItem.ToString gives "ListViewItem: {text}", so the text after the first "{"
-        ' minus the last character is the item text. For example, "ListViewItem: {Friends}"
-        ' becomes "Friends". The first "{" is always in the prefix, so a brace inside the group
-        ' name is kept.
-        Dim sSelectedlstItem As String = Convert.ToString(lstCntGrp.Items(mintSavedHoverIndex))
-        im = InStr(sSelectedlstItem, "{", CompareMethod.Binary)
-        sSelectedlstItem = Mid(sSelectedlstItem, im + 1)
-        sSelectedlstItem = Mid$(sSelectedlstItem, 1, Len(sSelectedlstItem) - 1)
+        Dim sSelectedlstItem As String = lstCntGrp.Items(mintSavedHoverIndex).Text
         icmd = New OleDb.OleDbCommand()
 
         li = New ListViewItem
@@ -567,10 +557,7 @@ Partial Public Class Form1
             Dim lvhti As ListViewHitTestInfo = Me.lstCntGrp.HitTest(e.Location)
             Dim itm1 As Integer = lvhti.Item.SubItems.IndexOf(lvhti.SubItem)
             iItmIND = lvhti.Item.Index
-            sSubitem2 = Convert.ToString(lstCntGrp.Items(iItmIND))
-            iItmIND = InStr(sSubitem2, "{", CompareMethod.Binary)
-            sSubitem2 = Mid(sSubitem2, iItmIND + 1)
-            sSubitem2 = Mid$(sSubitem2, 1, Len(sSubitem2) - 1)
+            sSubitem2 = lstCntGrp.Items(iItmIND).Text
 
             Dim sqlString As String
             Dim sqlCmd As New OleDb.OleDbCommand

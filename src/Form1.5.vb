@@ -549,14 +549,7 @@ Partial Public Class Form1
             Dim si As Integer = ht.Item.SubItems.IndexOf(ht.SubItem)
             iItmIND = ht.Item.Index
             intIndex = ht.Item.Index
-            ' ListViewItem.ToString gives the form "ListViewItem: {text}". The text between "{"
-            ' and the last character is kept, for example "ListViewItem: {Hello}" gives "Hello".
-            ' iItmIND ends up holding the position of "{", not the item index.
-            sItmname = Convert.ToString(lstMsg.Items.Item(iItmIND))
-            iItmIND = InStr(sItmname, "{")
-
-            sItmname = Mid(sItmname, iItmIND + 1)
-            sItmname = Mid(sItmname, 1, Len(sItmname) - 1)
+            sItmname = lstMsg.Items.Item(iItmIND).Text
             ' Column 1 of the clicked template is kept alongside its text.
             sSubitem = lstMsg.Items.Item(intIndex).SubItems(1).Text
         Catch ex As Exception

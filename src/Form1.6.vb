@@ -15,13 +15,7 @@ Partial Public Class Form1
         ' A drop that lands on no item only clears the highlight.
         If mobjHoverItem Is Nothing Then Exit Sub
         mintSavedHoverIndex = DirectCast(mobjHoverItem, ListViewItem).Index
-        ' ListViewItem.ToString gives "ListViewItem: {text}", so the group name is the text after
-        ' the first "{" minus the closing brace. For example, "ListViewItem: {Sales}" gives
-        ' "Sales".
-        Dim lstVal As String = Convert.ToString(lstMsgGrp.Items.Item(mintSavedHoverIndex))
-        Dim index As Integer = InStr(lstVal, "{")
-        lstVal = Mid(lstVal, index + 1)
-        lstVal = Mid(lstVal, 1, Len(lstVal) - 1)
+        Dim lstVal As String = lstMsgGrp.Items.Item(mintSavedHoverIndex).Text
         Dim SQLCommand As New OleDbCommand
         Dim LvwItem As New ListViewItem
         myItems = DirectCast(e.Data.GetData("System.Windows.Forms.ListViewItem()"), ListViewItem())
@@ -181,10 +175,7 @@ Partial Public Class Form1
                 myDT = lstMsgGrp.HitTest(e.Location)
                 myDT.Item.SubItems.IndexOf(myDT.SubItem)
                 iItmIND = myDT.Item.Index
-                sSubitem2 = Convert.ToString(lstMsgGrp.Items.Item(iItmIND))
-                iItmIND = InStr(sSubitem2, "{")
-                sSubitem2 = Mid(sSubitem2, iItmIND + 1)
-                sSubitem2 = Mid(sSubitem2, 1, Len(sSubitem2) - 1)
+                sSubitem2 = lstMsgGrp.Items.Item(iItmIND).Text
                 Dim SQLJob As New ListViewItem
                 Dim LvwItem As New ListViewItem
                 Dim SQLCommand As New OleDbCommand
