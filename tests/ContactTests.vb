@@ -44,4 +44,62 @@ Public Class ContactTests
                    Assert.Equal({"Friends|1", "Work|1"}, form.lstCntGrp.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray())
                End Sub)
     End Sub
+
+    ''' <summary>Drops the dragged items (from the list named lstV) on item target of the group list.</summary>
+    Friend Shared Sub Drop(ByVal form As galnoRo.Form1, ByVal from As String, ByVal groups As ListView, ByVal target As Integer, ByVal items() As ListViewItem)
+        UI.SetField(form, "lstV", from)
+        UI.SetField(form, "mobjHoverItem", groups.Items(target))
+        Dim data As New DataObject("System.Windows.Forms.ListViewItem()", items)
+        UI.Invoke(form, groups.Name & "_DragDrop", groups, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+    End Sub
+
+    <Fact>
+    Public Sub DraggedContactsMoveToTheGroupButOneWhoseNumberIsThere()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   UI.Rows("INSERT INTO CUSTOMERMASTERGENERAL (NAME,MOBILENO,CUSTOMERCATE,STREET1,STREET2,TOWNAREA,CITY,PIN) VALUES ('Bo','222','Friends','','','','','')")
+                   Open(form, "trvContacts")
+                   Press(form, form.lstCntGrp, 0)
+                   Drop(form, "lstCnt", form.lstCntGrp, 1, form.lstCnt.Items.Cast(Of ListViewItem)().ToArray())
+                   Assert.Equal({"Contact Bo already exists in Work group."}, UI.Messages)
+                   Assert.Equal({"Friends|Bo", "Work|Abel", "Work|Bea", "Work|Cara"},
+                                UI.Rows("SELECT CUSTOMERCATE || '|' || NAME FROM CUSTOMERMASTERGENERAL ORDER BY 1").Select(Function(r) r(0)).ToArray())
+                   Assert.Equal({"Friends|1", "Work|3"}, form.lstCntGrp.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GroupsMergeWithoutOverlapAndWithOverlapAnsweredYes()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   Open(form, "trvContacts")
+                   Press(form, form.lstCntGrp, 1)
+                   Drop(form, "lstCntGrp", form.lstCntGrp, 0, Nothing)
+                   Assert.Equal({"Friends|Abel", "Friends|Bea", "Friends|Cara"},
+                                UI.Rows("SELECT CUSTOMERCATE || '|' || NAME FROM CUSTOMERMASTERGENERAL ORDER BY 1").Select(Function(r) r(0)).ToArray())
+                   Assert.Equal(1, UI.Messages.Count)
+                   UI.Rows("INSERT INTO CUSTOMERMASTERGENERAL (NAME,MOBILENO,CUSTOMERCATE,STREET1,STREET2,TOWNAREA,CITY,PIN) VALUES ('Old Abel','111','Work','x','','','',''),('Dee','444','Work','y','','','','')")
+                   Open(form, "trvContacts")
+                   Press(form, form.lstCntGrp, 0)
+                   Drop(form, "lstCntGrp", form.lstCntGrp, 1, Nothing)
+                   Assert.Equal({"Work|Abel|", "Work|Bea|", "Work|Cara|", "Work|Dee|y"},
+                                UI.Rows("SELECT CUSTOMERCATE || '|' || NAME || '|' || STREET1 FROM CUSTOMERMASTERGENERAL ORDER BY 1").Select(Function(r) r(0)).ToArray())
+                   Assert.Contains("Some contact(s) already exists in Work group.", UI.Messages(2))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAGroupDeletesItsContacts()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   Open(form, "trvContacts")
+                   form.lstCntGrp.Items(0).Selected = True
+                   UI.Invoke(form, "tsCntGrpDelete_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal({"Bea"}, Texts(form.lstCnt))
+                   Assert.Equal({"Work"}, Texts(form.lstCntGrp))
+               End Sub)
+    End Sub
 End Class
