@@ -500,8 +500,8 @@ ErrHandler:
         Dim v1 As String
         v1 = txtDynamicMsg.Text
         ' Any other header inserts that column's »n» placeholder into the message.
-        txtDynamicMsg.Text = v1.Insert(carpos, "»" & e.Column.ToString & "»")
-        txtDynamicMsg.SelectionStart = carpos + 3
+        txtDynamicMsg.Text = v1.Insert(pos, "»" & e.Column.ToString & "»")
+        txtDynamicMsg.SelectionStart = pos + 3
 
     End Sub
     ''' <summary>
