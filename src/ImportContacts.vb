@@ -24,11 +24,6 @@ Public Class ImportContacts
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub CmbGroup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbGroup.KeyDown
-        If e.KeyCode = Keys.Enter Then
-            SendKeys.SendWait("{tab}")
-        End If
-    End Sub
     ''' <summary>
     ''' Picks the sheet as the Dynamic SMS Browse does.
     ''' </summary>
