@@ -1,0 +1,52 @@
+''' <summary>The Messages panel: templates and their groups.</summary>
+Public Class MessageTests
+    Private Shared Sub Seed()
+        UI.Fresh()
+        UI.Rows("INSERT INTO MESSAGECATEGORYMASTER VALUES ('Greetings'),('Offers')")
+        UI.Rows("INSERT INTO MESSAGEMASTER (MESSAGENAME,MESSAGECATEGORY,MESSAGENAMEFLD,CATEFLD) VALUES " &
+                "('Hello','Greetings','',''),('Bye','Greetings','',''),('Hello','Offers','',''),('Sale','Offers','','')")
+    End Sub
+
+    <Fact>
+    Public Sub TemplatesListGroupClickSortDragAndDelete()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   ContactTests.Open(form, "trvMessages")
+                   Assert.Equal(4, form.lstMsg.Items.Count)
+                   Assert.Equal({"Greetings|2", "Offers|2"}, form.lstMsgGrp.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray())
+                   ContactTests.Press(form, form.lstMsgGrp, 0)
+                   Assert.Equal({"Bye", "Hello"}, ContactTests.Texts(form.lstMsg))
+                   UI.Invoke(form, "lstMsg_ColumnClick", form.lstMsg, New ColumnClickEventArgs(0))
+                   UI.Invoke(form, "lstMsg_ColumnClick", form.lstMsg, New ColumnClickEventArgs(0))
+                   Assert.Equal({"Hello", "Bye"}, ContactTests.Texts(form.lstMsg))
+                   ContactTests.Drop(form, "lstMsg", form.lstMsgGrp, 1, form.lstMsg.Items.Cast(Of ListViewItem)().ToArray())
+                   Assert.Equal({"This template already exists in Offers group."}, UI.Messages)
+                   Assert.Equal({"Greetings|Hello", "Offers|Bye", "Offers|Hello", "Offers|Sale"},
+                                UI.Rows("SELECT MESSAGECATEGORY || '|' || MESSAGENAME FROM MESSAGEMASTER ORDER BY 1").Select(Function(r) r(0)).ToArray())
+                   form.lstMsg.Items(0).Selected = True
+                   form.lstMsg.FocusedItem = form.lstMsg.Items(0)
+                   UI.Invoke(form, "tsMsgDelete_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal(3, UI.Rows("SELECT * FROM MESSAGEMASTER").Count)
+                   Assert.Equal(3, form.lstMsg.Items.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TemplateGroupsMergeAndDeleteWithTheirTemplates()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   ContactTests.Open(form, "trvMessages")
+                   ContactTests.Press(form, form.lstMsgGrp, 0)
+                   ContactTests.Drop(form, "lstMsgGrp", form.lstMsgGrp, 1, Nothing)
+                   Assert.Equal({"Offers|Bye", "Offers|Hello", "Offers|Hello", "Offers|Sale"},
+                                UI.Rows("SELECT MESSAGECATEGORY || '|' || MESSAGENAME FROM MESSAGEMASTER ORDER BY 1").Select(Function(r) r(0)).ToArray())
+                   form.lstMsgGrp.Items(1).Selected = True
+                   UI.Invoke(form, "tsMsgGrpDelete_Click", Nothing, EventArgs.Empty)
+                   Assert.Empty(UI.Rows("SELECT * FROM MESSAGEMASTER"))
+                   Assert.Equal({"Greetings"}, ContactTests.Texts(form.lstMsgGrp))
+                   Assert.Equal(3, UI.Messages.Count)
+               End Sub)
+    End Sub
+End Class
