@@ -218,8 +218,7 @@ Partial Public Class Form1
                     Item = lv1.Items.Add(n)
                     Item.SubItems.Add(Format(reader("DT"), "dd/MM/yyyy") & " " & reader("TM"))
                     Item.SubItems.Add(reader("MOBILENO"))
-                    ' MESSAGE is shown as stored, so ^ and | are not turned back into quotes here.
-                    Item.SubItems.Add(reader("MESSAGE"))
+                    Item.SubItems.Add(Replace(Replace(reader("MESSAGE"), "^", Chr(39)), "|", Chr(34)))
                     If reader("STATUS") = True Then
                         Item.SubItems.Add("Sent")
                     Else

@@ -22,6 +22,7 @@ Public Class ExcelTests
         UI.Run(Sub()
                    Dim form As galnoRo.Form1 = UI.Main()
                    UI.Invoke(form, "TreeView1_NodeMouseClick", form.TreeView1, New TreeNodeMouseClickEventArgs(form.TreeView1.Nodes("trvDynamicSMS"), MouseButtons.Left, 1, 0, 0))
+                   form.lvXls.Items.Clear()
                    UI.Invoke(form, "ImportExcel", Sheet({"Ann", 919800000001.0, "Pune"}, {"Bob", 919800000002.0}))
                    Assert.Equal({"Sr.no", "Column1", "Column2", "Column3"}, form.lvXls.Columns.Cast(Of ColumnHeader)().Select(Function(c) c.Text))
                    Assert.Equal({"1|Ann|919800000001|Pune", "2|Bob|919800000002|"},
