@@ -15,7 +15,8 @@ Partial Public Class Form1
 
 #End Region
 
-    Private WithEvents sms As GsmCommMain
+    ' Not connected until btnConnect_Click opens a port, so the send checks can ask it at once.
+    Private WithEvents sms As New GsmCommMain("", 0, 0)
 
 #Region "Component Event"
 

@@ -440,7 +440,6 @@ Partial Public Class Form1
                     lpState(0, 2, 20)
                     SetLvText("Sending  " & strTxt)
                     SetLvSuccess2("Sending..", lvwInd2)
-                    ' Only the last entry is logged through lpINSgrpSMS in this loop.
                     If SendSingelFlash(strTxt) > 0 Then
                         SetLvSuccess3("Sent", lvwInd2)
                         lpINSgrpSMS("", strTxt, 1)
@@ -456,9 +455,11 @@ Partial Public Class Form1
                     SetLvSuccess2("Sending..", lvwInd2)
                     If SendSingelFlash(strSub) > 0 Then
                         SetLvSuccess3("Sent", lvwInd2)
+                        lpINSgrpSMS("", strSub, 1)
                         lpStsucess = lpStsucess + 1
                     Else
                         SetLvSuccess3("Failed", lvwInd2)
+                        lpINSgrpSMS("", strSub, 0)
                     End If
                     ' This blocks the sending thread for one second after every entry except the
                     ' last.

@@ -100,11 +100,10 @@ Partial Public Class Form1
         sTime = "T"
         Dim strSq As String
 
-        ' Stores ' as ^ and " as | in the shared smsTxt field, so smsTxt stays in this form after
-        ' the call. For example, Don't is stored as Don^t. A second call changes nothing, since no
-        ' quotes remain.
-        smsTxt = Replace(smsTxt, Chr(39), "^")
-        smsTxt = Replace(smsTxt, Chr(34), "|")
+        ' Stores ' as ^ and " as | in the row. For example, Don't is stored as Don^t. smsTxt keeps
+        ' the typed text for the recipients still to be sent to.
+        Dim sMsg As String = Replace(smsTxt, Chr(39), "^")
+        sMsg = Replace(sMsg, Chr(34), "|")
 
         Try
             DBCon()
@@ -123,7 +122,7 @@ Partial Public Class Form1
             Sq.Parameters.AddWithValue("@TM", purDate.ToString(sTime))
             Sq.Parameters.AddWithValue("@CUSTOMERCATE", sGroup)
             Sq.Parameters.AddWithValue("@MOBILENO", strMobile)
-            Sq.Parameters.AddWithValue("@MESSAGE", smsTxt)
+            Sq.Parameters.AddWithValue("@MESSAGE", sMsg)
             Sq.ExecuteNonQuery()
 
             Sq.Dispose()
