@@ -24,30 +24,26 @@ Public Class ModemTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.Run(Sub() UI.Field(Form, "_sms").Close())
-        For Each p As Process In Modems
+        For Each p As Process In Modems.Where(Function(m) Not m.HasExited)
             p.Kill()
         Next
     End Sub
 
-    ''' <summary>Starts a modem stand-in on the port Dir/name, logging to Dir/name.log unless told.</summary>
-    Private Function StartModem(ByVal name As String, Optional ByVal log As String = Nothing) As String
+    ''' <summary>Starts a modem stand-in on the port Dir/name (its log Dir/name.log unless told)
+    ''' and connects the Devices panel to it; returns the log.</summary>
+    Private Function Connect(ByVal name As String, Optional ByVal log As String = "") As String
         Dim port As String = Dir & "/" & name
+        log = If(log = "", port & ".log", log)
         Dim script As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../stubs/modem/start.sh"))
-        Modems.Add(Process.Start(New ProcessStartInfo("sh", script & " " & port & " " & If(log, port & ".log")) With {.UseShellExecute = False}))
+        Modems.Add(Process.Start(New ProcessStartInfo("sh", script & " " & port & " " & log) With {.UseShellExecute = False}))
         Dim until As Date = Now.AddSeconds(30)
         While Not File.Exists(port) AndAlso Now < until
             Thread.Sleep(50)
         End While
-        Return port
-    End Function
-
-    ''' <summary>Connects the Devices panel to a new stand-in; returns its log.</summary>
-    Private Function Connect(ByVal name As String, Optional ByVal log As String = Nothing) As String
-        Dim port As String = StartModem(name, log)
         Form.cmbPort.Text = port
         UI.Invoke(Form, "btnConnect_Click", Nothing, EventArgs.Empty)
         Assert.Equal("Devices (Connected)", Form.TreeView1.Nodes(4).Text)
-        Return If(log, port & ".log")
+        Return log
     End Function
 
     ''' <summary>Sends what the Create SMS panel holds, as its Send button does, until done.</summary>
