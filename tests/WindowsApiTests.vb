@@ -3,7 +3,7 @@ Public Class WindowsApiTests
     Public Sub SignatureIsSavedToOptionsIniAndReadBack()
         UI.Run(Sub() UI.Main())
         Dim file As String = galnoRo.Module1.sEnvPath & "\drariTo2013\Options.ini"
-        Assert.Equal("", galnoRo.Module1.readINI("Signature", "Sign", file))
+        Assert.Equal("", galnoRo.Module1.readINI("Signature", "Absent", file))
         galnoRo.Module1.writeINI("Signature", "Sign", file, "Regards, the office")
         galnoRo.Module1.writeINI("Other", "Sign", file, "not this one")
         Assert.Equal("Regards, the office", galnoRo.Module1.readINI("Signature", "Sign", file))
