@@ -157,6 +157,6 @@ Public Class AboutBox
     End Function
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://www.brinetec.in")
+        System.Diagnostics.Process.Start("xdg-open", "http://www.brinetec.in")
     End Sub
 End Class

@@ -589,7 +589,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ProductHomepageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductHomepageToolStripMenuItem.Click
-        System.Diagnostics.Process.Start("http://www.product-homepage.example")
+        System.Diagnostics.Process.Start("xdg-open", "http://www.product-homepage.example")
     End Sub
 
 End Class
