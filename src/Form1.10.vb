@@ -63,7 +63,7 @@ Partial Public Class Form1
             SetLvText(("Preparing to send.."))
             GetSMSProperties()
             Call DBCon()
-            Dim mCmd As New OleDbCommand("SELECT RNO,MOBILENO,MESSAGE FROM GROUPMSG WHERE STATUS=FALSE ORDER BY RNO", Cnn)
+            Dim mCmd As New OleDbCommand("SELECT RNO,MOBILENO,MESSAGE FROM GROUPMSG WHERE STATUS=FALSE AND ISNULL(OPTION1) ORDER BY RNO", Cnn)
             Dim mDr As OleDbDataReader = mCmd.ExecuteReader()
 
             If mDr.HasRows Then
@@ -81,9 +81,10 @@ Partial Public Class Form1
                     ' Sends are spaced one second apart, so a run of 30 rows takes at least 30
                     ' seconds.
                     Sleep(1000)
-                    ' strailString is appended to every retried message. A Nothing result means no
-                    ' PDUs could be built, and the row is shown as Failed.
-                    Dim msgs() As OutgoingSmsPdu = CreateConcatMessage(mDr("MESSAGE") & strailString, mDr("mobileno"), False, False)
+                    ' The stored ^ and | turn back into quotes and strailString is appended to every
+                    ' retried message. A Nothing result means no PDUs could be built, and the row is
+                    ' shown as Failed.
+                    Dim msgs() As OutgoingSmsPdu = CreateConcatMessage(Replace(Replace(mDr("MESSAGE"), "^", "'"), "|", """") & strailString, mDr("mobileno"), False, False)
                     If Not msgs Is Nothing Then
                         ' The row counts as sent when SendMultiple reports more than zero. Only
                         ' then is it marked done in the database.

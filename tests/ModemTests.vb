@@ -206,13 +206,16 @@ Public Class ModemTests
     <Fact>
     Public Sub RetryFailedResendsTheFailedMessages()
         UI.Run(Sub()
-                   UI.Rows("INSERT INTO GROUPMSG (DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS) VALUES (?,?,?,?,?,?)", Now.ToString("yyyy-MM-dd HH:mm:ss"), "10:00:00", "", "5550001", "Again", False)
+                   ' A queued Outbox row stays out of the retry; the stored ^ goes out as a quote.
+                   Dim insert As String = "INSERT INTO GROUPMSG (DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS,OPTION1) VALUES (?,?,?,?,?,?,?)"
+                   UI.Rows(insert, Now.ToString("yyyy-MM-dd HH:mm:ss"), "10:00:00", "", "5550009", "Queued", False, "Outbox")
+                   UI.Rows(insert, Now.ToString("yyyy-MM-dd HH:mm:ss"), "10:00:00", "", "5550001", "Don^t", False, DBNull.Value)
                    Dim log As String = Connect("retry")
                    UI.Invoke(Form, "RetryFailedToolStripMenuItem_Click", Nothing, EventArgs.Empty)
                    UI.Invoke(Form, "tsbtnRsendNew_Click", Nothing, EventArgs.Empty)
                    Assert.True(UI.Pump(Function() UI.Messages.Contains("Completed.")))
-                   Assert.Equal({("5550001", 0, "Again" & Trailer, 1)}, Sent(log))
-                   Assert.Equal(1, UI.Rows("SELECT * FROM GROUPMSG WHERE STATUS=1").Count)
+                   Assert.Equal({("5550001", 0, "Don't" & Trailer, 1)}, Sent(log))
+                   Assert.Equal({"5550001"}, UI.Rows("SELECT MOBILENO FROM GROUPMSG WHERE STATUS=1").Select(Function(r) CStr(r(0))))
                End Sub)
     End Sub
 
