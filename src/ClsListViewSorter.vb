@@ -42,8 +42,9 @@ Public Class ClsListViewSorter
             ' Both values must be numeric to compare as numbers. A mix falls through to the date
             ' test, then to text.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                ' Val gives Doubles, so "9" sorts before "10", whereas text order puts "10" first.
-                Return Val(string_x).CompareTo(Val(string_y))
+                ' CDbl reads every form IsNumeric accepts (separators, currency), so "9" sorts before
+                ' "10" and "1,500" after "200", whereas text order puts "10" first.
+                Return CDbl(string_x).CompareTo(CDbl(string_y))
 
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return Date.Parse(string_x).CompareTo(Date.Parse(string_y))
@@ -56,7 +57,7 @@ Public Class ClsListViewSorter
         Else
             ' Descending swaps the arguments instead of negating the result.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
-                Return Val(string_y).CompareTo(Val(string_x))
+                Return CDbl(string_y).CompareTo(CDbl(string_x))
 
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 Return Date.Parse(string_y).CompareTo(Date.Parse(string_x))

@@ -106,6 +106,8 @@ Partial Public Class Form1
 canWhile:
                 lvwInd += 1
             End If
+            mDr.Close()
+            mCmd.Connection.Close()
 
             ' tc is cleared here so that the next retry does not stop at once on a stale abort.
             If tc = True Then
@@ -133,7 +135,7 @@ canWhile:
             SetLvText(("")) 'clear status
             lpRSendED(True)
             lpCtrlED(True, "")
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
             t3.Abort()
         End Try
     End Sub
@@ -213,8 +215,8 @@ canWhile:
 
 
             ' OleDb parameters bind by position, not by name, so they must be added in the order
-            ' DT, TM, RNO to match the three ? marks. Errors are swallowed, so a failed update
-            ' leaves the row STATUS=FALSE and it is picked up again on the next retry.
+            ' DT, TM, RNO to match the three ? marks. A failed update is reported; the row stays
+            ' STATUS=FALSE and is picked up again on the next retry.
             Dim sQuery As String = "UPDATE GROUPMSG SET DT=?,TM=?, STATUS=TRUE,OPTION1=NULL WHERE RNO=?"
             Cmd = New OleDbCommand(sQuery, Cnn)
             ' DT and TM are stored as text in the current culture's short date ("d") and long time
@@ -228,7 +230,7 @@ canWhile:
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
 
     End Sub
@@ -304,7 +306,8 @@ canWhile:
             End If
 
             ' Strength bands are 1-10 low, 11-40 medium, 41-80 high and 81-100 full. Values
-            ' outside these bands leave the icon as it was.
+            ' outside these bands leave the icon as it was. The icon is set on the UI thread.
+            Me.Invoke(New Action(Sub()
             If sinfo.SignalStrength >= 1 And sinfo.SignalStrength <= 10 Then
                 tslblSignal.Image = My.Resources.Low_signal
             ElseIf sinfo.SignalStrength >= 11 And sinfo.SignalStrength <= 40 Then
@@ -316,6 +319,7 @@ canWhile:
             ElseIf sinfo.SignalStrength >= 81 And sinfo.SignalStrength <= 100 Then
                 tslblSignal.Image = My.Resources.Full_signal
             End If
+            End Sub))
         Catch ex As Exception
         End Try
     End Sub
@@ -343,6 +347,7 @@ canWhile:
             Me.Cursor = Cursors.Default
             oSheet = Nothing
             oBook = Nothing
+            oXL.Quit()
             tsbtnSendDynamic.Enabled = False
             tsbtnAbortDynamic.Enabled = False
             lvXls.Columns.Clear()

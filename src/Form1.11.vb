@@ -238,8 +238,8 @@ Partial Public Class Form1
         Dim vmob, s2, vmsg, vid As String
         Dim vdat As DateTime = DateTime.Now
         Dim Dt, Tm As String
-        ' "d" and "T" are the .NET short-date and long-time patterns. Their output is placed
-        ' inside Access #...# date literals, so it follows the current culture.
+        ' "d" and "T" are the .NET short-date and long-time patterns. Their output is passed as
+        ' parameters, which the database reads in the current culture.
         Dt = "d"
         Tm = "T"
         Call DBCon()
@@ -276,9 +276,11 @@ Partial Public Class Form1
 
 
                     vmob = .Items(row).SubItems(icol).Text
-                    ' OleDb binds ? by position and ignores parameter names. The two AddWithValue
-                    ' calls must stay in MOBILENO, MESSAGE order.
-                    Cmd = New OleDb.OleDbCommand("INSERT INTO DYNAMICMESSAGES(DT,TM,MOBILENO,MESSAGE) VALUES (#" & vdat.ToString(Dt) & "#,#" & vdat.ToString(Tm) & "#,?,?)", Cnn)
+                    ' OleDb binds ? by position and ignores parameter names. The AddWithValue calls
+                    ' must stay in DT, TM, MOBILENO, MESSAGE order.
+                    Cmd = New OleDb.OleDbCommand("INSERT INTO DYNAMICMESSAGES(DT,TM,MOBILENO,MESSAGE) VALUES (?,?,?,?)", Cnn)
+                    Cmd.Parameters.AddWithValue("@DT", vdat.ToString(Dt))
+                    Cmd.Parameters.AddWithValue("@TM", vdat.ToString(Tm))
                     Cmd.Parameters.AddWithValue("@MOBILENO", vmob)
                     Cmd.Parameters.AddWithValue("@MESSAGE", Dtstr)
                     Cmd.ExecuteNonQuery()
@@ -472,6 +474,7 @@ Partial Public Class Form1
             lpBrowseDYED(True)
             lpDynamicMsgED(True)
             lpCtrlED(True, "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
             ' Aborting the current thread raises ThreadAbortException here, so nothing after this
             ' line runs.
             tDynamic.Abort()
@@ -484,9 +487,9 @@ Partial Public Class Form1
             If System.Windows.Forms.MessageBox.Show("Do you want to abort sending message(s).?", "Abort", MessageBoxButtons.YesNo, _
            MessageBoxIcon.Stop, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 ' This only raises the flag. The worker notices it before its next row and does
-                ' its own cleanup.
+                ' its own cleanup, which enables Send again.
                 tc = True
-                lpSendDYED(True)
+                lpSendDYED(False)
                 Call lpState(0, 1, 0)
                 SetLvText("")
             End If
@@ -564,6 +567,8 @@ Partial Public Class Form1
 
                 ' Empty category: nothing is listed, and the notice is left to DropDownClosed.
                 bRes1 = False
+                reader.Close()
+                Cmd.Dispose()
             End If
 
 

@@ -240,6 +240,9 @@ GotoLast1:
                             SetLvOutbox("Failed", lvwInd)
                             lvwInd = lvwInd + 1
                         End If
+                    Else
+                        ' No parts could be built for this number; the next row has the next index.
+                        lvwInd = lvwInd + 1
                     End If
                     setlvTopitemOutbox(lvwInd - 1)
                 Loop
@@ -256,6 +259,7 @@ GotoLast1:
                 SetTrvNode(lfOutBoxCnt())
                 tc = False
                 MsgBox("Sending aborted.", MsgBoxStyle.Information, strAppTitle)
+                Exit Sub
             End If
             msgOperation = ""
             lpState(0, 0, 0)
@@ -390,7 +394,7 @@ GotoLast1:
             Exit Sub
         End If
 
-        If Len(txtDynamicMsg.Text) = 0 And Trim(txtDynamicMsg.Text) = "" Then
+        If Len(txtDynamicMsg.Text) = 0 Or Trim(txtDynamicMsg.Text) = "" Then
             MsgBox("Message is empty. Please type your message.", MsgBoxStyle.Information)
             txtDynamicMsg.Focus()
             Exit Sub
@@ -458,7 +462,7 @@ GotoLast1:
             SetTrvNode(lfOutBoxCnt())
             MsgBox("Sent to Outbox.", MsgBoxStyle.Information)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
     End Sub
 
@@ -477,6 +481,8 @@ GotoLast1:
             If reader.HasRows Then
                 reader.Read()
                 lfOutBoxCnt = reader("X")
+                reader.Close()
+                CMD.Connection.Close()
                 ' Leaves with the count already set, which skips the Return 0 below.
                 Exit Try
             End If

@@ -34,7 +34,7 @@ Partial Public Class Form1
         Const WM_VSCROLL As Integer = &H115
         ' The direction travels as the wParam of WM_VSCROLL, so it has to be one of that message's
         ' scroll codes.
-        SendMessage(objControl.Handle.ToInt32(), WM_VSCROLL, intDirection, vbNull)
+        SendMessage(objControl.Handle.ToInt32(), WM_VSCROLL, intDirection, 0)
 
     End Sub
 

@@ -381,9 +381,9 @@ Partial Public Class Form1
         li = New ListViewItem
         myItems = e.Data.GetData("System.Windows.Forms.ListViewItem()")
         knt = 0
-        ' The payload is not checked. lstV, set by whichever ItemDrag started the drag, decides
-        ' which branch runs.
-        If lstV = "lstCnt" Then
+        ' lstV, set by whichever ItemDrag started the drag, decides which branch runs. Dropped data
+        ' that holds no list items moves no contact.
+        If lstV = "lstCnt" And myItems IsNot Nothing Then
             For Each li In myItems
                 targetgr = myItems(knt).SubItems(0).Text
                 sSubitem = myItems(knt).SubItems(1).Text
@@ -598,7 +598,7 @@ Partial Public Class Form1
             sSubitem4 = ""
             sSubitem5 = ""
             sSubitem6 = ""
-            Cnn.Close()
+            sqlCmd.Connection.Close()
 
             Exit Sub
 

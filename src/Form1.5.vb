@@ -39,6 +39,12 @@ Partial Public Class Form1
                 If results = vbYes Then
                     Call lpUPDrec(fromGroup, toGroup)
                 ElseIf results = vbNo Then
+                    ' No moves every contact, duplicates included, with the same UPDATE as below.
+                    Dim CommandNo As New OleDbCommand("UPDATE cUSTOMERMASTERGENERAL SET cUSTOMERCATE=? WHERE cUSTOMERCATE=?", Cnn)
+                    CommandNo.Parameters.AddWithValue("?", If(toGroup, ""))
+                    CommandNo.Parameters.AddWithValue("?", If(fromGroup, ""))
+                    CommandNo.ExecuteNonQuery()
+                    CommandNo.Dispose()
                     Exit Function
                 ElseIf results = vbCancel Then
                     Exit Function
@@ -69,13 +75,15 @@ Partial Public Class Form1
                 End If
 
 
-                ' Cnn is closed only on the no-overlap path.
                 Cnn.Close()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
         Finally
-
+            ' Every path closes the check query's reader, its connection and Cnn.
+            If dr IsNot Nothing Then dr.Close()
+            Command.Connection.Close()
+            Cnn.Close()
         End Try
 
     End Function
@@ -165,9 +173,12 @@ Partial Public Class Form1
                 End If
 
                 drTopup.Close()
+                Command1.Connection.Close()
 
             Loop
         End If
+        dr.Close()
+        Command.Connection.Close()
 
     End Sub
 
@@ -355,7 +366,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Only the first selected group is deleted. With no selection, Item(0) throws and the Catch
-    ''' swallows it, so nothing is removed.
+    ''' reports it, so nothing is removed.
     ''' </summary>
     Private Sub lpDELGroup()
         Try
@@ -381,6 +392,7 @@ Partial Public Class Form1
             Call lpLOADCONTACTS(lstCnt, "")
             Call lpLOADCNTGRP(lstCntGrp)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
     End Sub
 

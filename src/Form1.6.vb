@@ -206,7 +206,7 @@ Partial Public Class Form1
                 sSubitem4 = ""
                 sSubitem5 = ""
                 sSubitem6 = ""
-                Cnn.Close()
+                SQLCommand.Connection.Close()
 
             Catch ex As Exception
             End Try
@@ -273,6 +273,8 @@ Partial Public Class Form1
         Catch myerror As Exception
             MsgBox(myerror.Message)
         Finally
+            ' The overlap check's own connection, and with it its reader, is closed on every path.
+            SQLCommand.Connection.Close()
         End Try
     End Function
 
@@ -319,8 +321,11 @@ Partial Public Class Form1
                     SQLCommandr.Dispose()
                 End If
                 myDataReaderID.Close()
+                SQLCommandid.Connection.Close()
             End While
         End If
+        myDataReader.Close()
+        SQLCommand.Connection.Close()
     End Sub
 
     Private Sub tsMsgEdit_Click(sender As Object, e As EventArgs) Handles tsMsgEdit.Click
@@ -404,11 +409,11 @@ Partial Public Class Form1
 
     Private Sub tsMsgGrpDelete_Click(sender As Object, e As EventArgs) Handles tsMsgGrpDelete.Click
         Dim iSelItem As Integer
-        ' The second column is read as a number. Val turns non-numeric or empty text into 0, and
-        ' such groups are deleted after only one confirmation.
-        iSelItem = Val(lstMsgGrp.Items.Item(lstMsgGrp.SelectedItems.Item(0).Index).SubItems(1).Text)
         Dim Ans As String
         Try
+            ' The second column is read as a number. Val turns non-numeric or empty text into 0,
+            ' and such groups are deleted after only one confirmation.
+            iSelItem = Val(lstMsgGrp.Items.Item(lstMsgGrp.SelectedItems.Item(0).Index).SubItems(1).Text)
             If lstMsgGrp.Items.Count > 0 Then
                 lstMsgGrp.HideSelection = False
 
@@ -468,6 +473,7 @@ Partial Public Class Form1
             lpLOADMSG(lstMsg, "")
             lpLOADMSGGRP(lstMsgGrp)
         Catch myerror As Exception
+            MsgBox(myerror.Message)
         End Try
     End Sub
 
@@ -545,8 +551,9 @@ Partial Public Class Form1
             End If
             myDataReader.Close()
             SQLCommand.Dispose()
+            SQLCommand.Connection.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub

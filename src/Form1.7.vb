@@ -678,6 +678,9 @@ Partial Public Class Form1
                             lpINSgrpSMS(lsCate, lReader("mobileno"), 0)
                         End If
 
+                    Else
+                        ' No parts could be built for this number; the next contact has the next row.
+                        lvwInd = lvwInd + 1
                     End If
                     ' Keeps the row just written in view; see setlvTopitem.
                     setlvTopitem(lvwInd - 1)
@@ -723,6 +726,7 @@ lpByPass:
             SetLvText("")
             lpSendED(True)
             lpCtrlED(True, "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
             t1.Abort()
         End Try
 

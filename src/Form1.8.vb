@@ -251,6 +251,9 @@ Partial Public Class Form1
                 Cmd2.Dispose()
                 Cnn.Close()
             Else
+                dr1.Close()
+                Cmd2.Dispose()
+                Cnn.Close()
             End If
         Catch ex As Exception
 
@@ -294,7 +297,10 @@ Partial Public Class Form1
 
             Else
                 bRes = False
+                dr1.Close()
+                Cmd2.Dispose()
             End If
+            Cmd2.Connection.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -316,8 +322,8 @@ Partial Public Class Form1
                 MsgBox("Backup complete.!", MsgBoxStyle.Information)
                 Me.statUslabel.Text = ""
                 Me.statusPbar.Value = 0
-                Me.Cursor = Cursors.Default
             End If
+            Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)

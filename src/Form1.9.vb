@@ -24,25 +24,24 @@ Partial Public Class Form1
         txtMessage.Clear()
 
         Ctrl.Items.Clear()
-        ' The formatted string converts back to a date, so both pickers show today and match the
-        ' query below.
-        dtpFrom.Value = Format(Now(), "MM/dd/yyyy")
-        dtpTo.Value = Format(Now(), "MM/dd/yyyy")
+        ' Both pickers show today, matching the query below.
+        dtpFrom.Value = Today
+        dtpTo.Value = Today
 
         If Sentstatus = 0 Then
             ' Access reads #...# date literals month first, hence MM/dd/yyyy. From and to are both
             ' today, so only today's rows match. ISNULL(OPTION1) keeps only rows with no OPTION1
             ' value.
             sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
-               "WHERE DT>=#" & Format(Now(), "MM/dd/yyyy") & "# AND DT<=#" & Format(Now(), "MM/dd/yyyy") & "# AND STATUS=TRUE" _
+               "WHERE DT>=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND DT<=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND STATUS=TRUE" _
               & " AND ISNULL(OPTION1) ORDER BY RNO"
         ElseIf Sentstatus = 1 Then
             sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
-             "WHERE DT>=#" & Format(Now(), "MM/dd/yyyy") & "# AND DT<=#" & Format(Now(), "MM/dd/yyyy") & "# AND STATUS=FALSE" _
+             "WHERE DT>=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND DT<=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND STATUS=FALSE" _
             & " AND ISNULL(OPTION1) ORDER BY RNO"
         ElseIf Sentstatus = 2 Then
             sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
-            "WHERE DT>=#" & Format(Now(), "MM/dd/yyyy") & "# AND DT<=#" & Format(Now(), "MM/dd/yyyy") & "#" _
+            "WHERE DT>=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND DT<=#" & Format(Now(), "MM\/dd\/yyyy") & "#" _
             & " AND ISNULL(OPTION1) ORDER BY RNO"
         End If
         Try
@@ -85,6 +84,7 @@ Partial Public Class Form1
             conn.Dispose()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
     End Sub
 
@@ -165,6 +165,7 @@ Partial Public Class Form1
 
             Sq.Dispose()
         Catch de As Exception
+            MsgBox(de.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
 
     End Sub
@@ -193,16 +194,16 @@ Partial Public Class Form1
         ' chosen, lists all statuses.
         If cmbFilterby.SelectedIndex = 0 Then
             sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
-               "WHERE DT>=#" & Format(dtpFrom.Value, "MM/dd/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM/dd/yyyy") & "# AND STATUS=TRUE" _
+               "WHERE DT>=#" & Format(dtpFrom.Value, "MM\/dd\/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM\/dd\/yyyy") & "# AND STATUS=TRUE" _
              & " AND ISNULL(OPTION1) ORDER BY RNO"
 
         ElseIf cmbFilterby.SelectedIndex = 1 Then
             sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
-               "WHERE DT>=#" & Format(dtpFrom.Value, "MM/dd/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM/dd/yyyy") & "# AND STATUS=FALSE" _
+               "WHERE DT>=#" & Format(dtpFrom.Value, "MM\/dd\/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM\/dd\/yyyy") & "# AND STATUS=FALSE" _
              & " AND ISNULL(OPTION1) ORDER BY RNO"
         Else
             sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
-                  "WHERE DT>=#" & Format(dtpFrom.Value, "MM/dd/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM/dd/yyyy") & "#" _
+                  "WHERE DT>=#" & Format(dtpFrom.Value, "MM\/dd\/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM\/dd\/yyyy") & "#" _
                 & " AND ISNULL(OPTION1) ORDER BY RNO"
         End If
 
@@ -433,6 +434,7 @@ Partial Public Class Form1
             reader.Close()
             conn.Dispose()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
     End Sub
 

@@ -67,7 +67,8 @@ Module Module1
             myDataReader.Close()
             oDBCmd.Dispose()
         Catch exp As Exception
-
+            MsgBox(exp.Message, MsgBoxStyle.Critical)
+            oDBCmd.Connection.Close()
         End Try
 
     End Sub
@@ -111,6 +112,8 @@ Module Module1
             myDataReader.Close()
             oDBCmd.Dispose()
         Catch exp As Exception
+            MsgBox(exp.Message, MsgBoxStyle.Critical)
+            oDBCmd.Connection.Close()
         End Try
 
     End Sub
@@ -165,6 +168,8 @@ Module Module1
             myDataReader.Close()
             oDBCmd.Dispose()
         Catch exp As Exception
+            MsgBox(exp.Message, MsgBoxStyle.Critical)
+            oDBCmd.Connection.Close()
         End Try
 
     End Sub
@@ -208,6 +213,8 @@ Module Module1
             myDataReader.Close()
             oDBCmd.Dispose()
         Catch exp As Exception
+            MsgBox(exp.Message, MsgBoxStyle.Critical)
+            oDBCmd.Connection.Close()
         End Try
 
     End Sub

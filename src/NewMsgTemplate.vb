@@ -42,6 +42,7 @@ Public Class NewMsgTemplate
             CmbGroup.Select()
             RecSO.Close()
             cmd.Dispose()
+            cmd.Connection.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -182,13 +183,16 @@ Public Class NewMsgTemplate
                     If dr.HasRows Then
                         Me.Cursor = Cursors.Arrow
                         MsgBox("Template already exists in " & CmbGroup.Text & " group.", MsgBoxStyle.Information, strAppTitle)
-                        CmbGroup.SelectionStart = 1
-                        CmbGroup.SelectionStart = Len(CmbGroup.Text)
+                        CmbGroup.SelectionStart = 0
+                        CmbGroup.SelectionLength = Len(CmbGroup.Text)
                         CmbGroup.Focus()
+                        dr.Close()
+                        cb.Connection.Close()
                         Exit Sub
                     End If
                     cb.Dispose()
                     dr.Close()
+                    cb.Connection.Close()
                     strsql = "Select cATEGORY FROM mESSAGECATEGORYMASTER WHERE cATEGORY=?"
                     cmd = New OleDbCommand(strsql, Cnn)
                     cmd.Parameters.AddWithValue("@cATEGORY", CmbGroup.Text)

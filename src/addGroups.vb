@@ -7,7 +7,7 @@ Public Class addGroups
 
     ''' <summary>
     ''' Loads every category name into the available list in the order the query sorts them. Any
-    ''' error is swallowed, which leaves the list empty or partly filled.
+    ''' error is reported and leaves the list empty or partly filled.
     ''' </summary>
     Private Sub lpGrploadShortSMS()
 
@@ -34,9 +34,10 @@ Public Class addGroups
             End If
             odrLoadShortSMS.Close()
             cdLoadShortSMS.Dispose()
+            cdLoadShortSMS.Connection.Close()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 

@@ -9,7 +9,7 @@ Module copyfast
         Dim Buffer As String
         Dim ByteSLeft As Short
         Dim BytePointer As Integer
-        Dim Count1, Count2, TotCount As Short
+        Dim Count1, Count2, TotCount As Integer
         'Check wether the Destination file exists or not
         If Dir(Destination) <> "" Then
             Kill(Destination)

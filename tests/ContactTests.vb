@@ -29,11 +29,14 @@ Public Class ContactTests
         UI.Run(Sub()
                    Dim form As galnoRo.Form1 = UI.Main()
                    Seed()
+                   UI.Rows("UPDATE CUSTOMERMASTERGENERAL SET PIN=CASE NAME WHEN 'Abel' THEN '1,500' ELSE '200' END")
                    Open(form, "trvContacts")
                    Assert.Equal({"Abel", "Bea", "Cara"}, Texts(form.lstCnt))
                    Assert.Equal({"Friends|2", "Work|1"}, form.lstCntGrp.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray())
                    Press(form, form.lstCntGrp, 0)
                    Assert.Equal({"111", "333"}, Texts(form.lstCnt, 1))
+                   UI.Invoke(form, "lstCnt_ColumnClick", form.lstCnt, New ColumnClickEventArgs(6))
+                   Assert.Equal({"200", "1,500"}, Texts(form.lstCnt, 6))
                    UI.Invoke(form, "lstCnt_ColumnClick", form.lstCnt, New ColumnClickEventArgs(1))
                    UI.Invoke(form, "lstCnt_ColumnClick", form.lstCnt, New ColumnClickEventArgs(1))
                    Assert.Equal({"333", "111"}, Texts(form.lstCnt, 1))
@@ -87,6 +90,53 @@ Public Class ContactTests
                    Assert.Equal({"Work|Abel|", "Work|Bea|", "Work|Cara|", "Work|Dee|y"},
                                 UI.Rows("SELECT CUSTOMERCATE || '|' || NAME || '|' || STREET1 FROM CUSTOMERMASTERGENERAL ORDER BY 1").Select(Function(r) r(0)).ToArray())
                    Assert.Contains("Some contact(s) already exists in Work group.", UI.Messages(2))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GroupsMergeWithOverlapAnsweredNoAddsTheDuplicates()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   UI.Rows("INSERT INTO CUSTOMERMASTERGENERAL (NAME,MOBILENO,CUSTOMERCATE,STREET1,STREET2,TOWNAREA,CITY,PIN) VALUES ('Old Abel','111','Work','','','','','')")
+                   Open(form, "trvContacts")
+                   Press(form, form.lstCntGrp, 0)
+                   UI.Answers.Enqueue(DialogResult.Yes)
+                   UI.Answers.Enqueue(DialogResult.No)
+                   Drop(form, "lstCntGrp", form.lstCntGrp, 1, Nothing)
+                   Assert.Equal({"Work|Abel", "Work|Bea", "Work|Cara", "Work|Old Abel"},
+                                UI.Rows("SELECT CUSTOMERCATE || '|' || NAME FROM CUSTOMERMASTERGENERAL ORDER BY 1").Select(Function(r) r(0)).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GroupClicksMergesTheGroupsDialogAndTheOutboxCountCloseTheirConnections()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   UI.Rows("INSERT INTO MESSAGECATEGORYMASTER VALUES ('Greetings')")
+                   UI.Rows("INSERT INTO CUSTOMERMASTERGENERAL (NAME,MOBILENO,CUSTOMERCATE,STREET1,STREET2,TOWNAREA,CITY,PIN) VALUES ('Bo','222','Friends','','','','','')")
+                   Dim jobs As New List(Of (String, String, Action)) From {
+                       ("contact group click", "trvContacts", Sub() Press(form, form.lstCntGrp, 0)),
+                       ("template group click", "trvMessages", Sub() Press(form, form.lstMsgGrp, 0)),
+                       ("merge of overlapping contacts", "trvContacts", Sub()
+                                                                           UI.Invoke(form, "lpUPDrec", "Friends", "Work")
+                                                                           UI.Invoke(form, "lpUPDrec", "Work", "Friends")
+                                                                       End Sub),
+                       ("groups dialog", "trvContacts", Sub()
+                                                            galnoRo.My.MyProject.Forms.addGroups.Show()
+                                                            galnoRo.My.MyProject.Forms.addGroups.Close()
+                                                        End Sub),
+                       ("outbox count", "trvContacts", Sub() UI.Invoke(form, "lfOutBoxCnt"))}
+                   For Each job In jobs
+                       Open(form, job.Item2)
+                       job.Item3()
+                       Dim before As Integer = UI.OpenFiles()
+                       For i As Integer = 1 To 5
+                           job.Item3()
+                       Next
+                       Assert.True(UI.OpenFiles() - before < 5, job.Item1 & " left files open: " & (UI.OpenFiles() - before))
+                   Next
                End Sub)
     End Sub
 

@@ -47,6 +47,8 @@ Public Class MessageTests
                    Assert.Empty(UI.Rows("SELECT * FROM MESSAGEMASTER"))
                    Assert.Equal({"Greetings"}, ContactTests.Texts(form.lstMsgGrp))
                    Assert.Equal(3, UI.Messages.Count)
+                   UI.Invoke(form, "tsMsgGrpDelete_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal("No group was selected.", UI.Messages.Last())
                End Sub)
     End Sub
 End Class

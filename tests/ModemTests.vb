@@ -239,6 +239,27 @@ Public Class ModemTests
     End Sub
 
     <Fact>
+    Public Sub DynamicSmsAbortKeepsSendOffUntilTheSendingStops()
+        UI.Run(Sub()
+                   Connect("dynamic-abort")
+                   UI.Invoke(Form, "lpAddlvwClm", 1L)
+                   For Each number As String In {"5550001", "5550002", "5550003"}
+                       Dim item As ListViewItem = Form.lvXls.Items.Add(CStr(Form.lvXls.Items.Count + 1))
+                       item.SubItems.Add(number)
+                       item.Checked = True
+                   Next
+                   Form.cmbColumns.SelectedIndex = 0
+                   Form.txtDynamicMsg.Text = "Hi"
+                   UI.Invoke(Form, "tsbtnSendDynamic_Click", Nothing, EventArgs.Empty)
+                   UI.Invoke(Form, "tsbtnAbortDynamic_Click", Nothing, EventArgs.Empty)
+                   Assert.False(Form.tsbtnSendDynamic.Enabled)
+                   Assert.True(UI.Pump(Function() UI.Messages.Contains("Sending aborted.")))
+                   Assert.True(Form.tsbtnSendDynamic.Enabled)
+                   Form.lvXls.Items.Clear()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ATextJustOverOnePartGoesInTwoParts()
         UI.Run(Sub()
                    Dim log As String = Connect("long")

@@ -30,6 +30,15 @@ Public Class OutboxTests
                    UI.Invoke(form, "tsBtnDelete_Click", Nothing, EventArgs.Empty)
                    Assert.Equal(5, form.LstOutbox.Items.Count)
                    Assert.Equal("Outbox (5)", form.TreeView1.Nodes(7).Text)
+                   ' A placeholder left open cannot be filled, and the user is told.
+                   ContactTests.Open(form, "trvDynamicSMS")
+                   UI.Invoke(form, "ImportExcel", ExcelTests.Sheet({"Ann", "600"}))
+                   form.cmbColumns.SelectedIndex = 1
+                   form.txtDynamicMsg.Text = "Hi »1"
+                   Dim told As Integer = UI.Messages.Count
+                   UI.Invoke(form, "tsbtndySendOutbox_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal(told + 1, UI.Messages.Count)
+                   Assert.Equal("Outbox (5)", form.TreeView1.Nodes(7).Text)
                End Sub)
     End Sub
 
@@ -48,7 +57,15 @@ Public Class OutboxTests
         UI.Run(Sub()
                    Dim form As galnoRo.Form1 = UI.Main()
                    Record(form)
-                   ContactTests.Open(form, "trvReports")
+                   ' The panel opens on today whatever the culture's date order.
+                   Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                   Try
+                       ContactTests.Open(form, "trvReports")
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+                   Assert.Equal(Today, form.dtpFrom.Value.Date)
                    Assert.Equal({"111", "222"}, ContactTests.Texts(form.lv1, 2))
                    form.cmbFilterby.SelectedIndex = 0
                    UI.Invoke(form, "btnRptsubmit_Click", Nothing, EventArgs.Empty)

@@ -19,6 +19,8 @@ Public Module UI
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>How the next message boxes are answered.</summary>
     Public Answer As DialogResult = DialogResult.Yes
+    ''' <summary>Answers for the next message boxes, in turn, before Answer.</summary>
+    Public ReadOnly Answers As New Queue(Of DialogResult)
 
     Public ReadOnly DataDir As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/drariTo2013"
 
@@ -71,7 +73,7 @@ Public Module UI
             SyncLock Messages
                 Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
             End SyncLock
-            f.DialogResult = Answer
+            f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), Answer)
             f.Close()
         Next
     End Sub
@@ -87,6 +89,7 @@ Public Module UI
     Public Sub Fresh()
         Messages.Clear()
         Answer = DialogResult.Yes
+        Answers.Clear()
         If Not File.Exists(DataDir & "/DATA.mdb") Then Return
         Using c As New SqliteConnection("Data Source=" & DataDir & "/DATA.mdb;Journal Mode=WAL")
             c.Open()
@@ -117,6 +120,11 @@ Public Module UI
             End Using
         End Using
         Return result
+    End Function
+
+    ''' <summary>How many files the process holds open; each open database connection holds some.</summary>
+    Public Function OpenFiles() As Integer
+        Return Directory.GetFileSystemEntries("/proc/self/fd").Length
     End Function
 
     ''' <summary>Calls one of the form's own (private) methods or handlers.</summary>

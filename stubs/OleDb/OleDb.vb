@@ -71,7 +71,8 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(ToSqlite().ExecuteReader())
+            Dim cmd As SqliteCommand = ToSqlite()
+            Return New OleDbDataReader(cmd.ExecuteReader(), cmd)
         End Function
 
         Public Function ExecuteNonQuery() As Integer
@@ -153,9 +154,11 @@ Namespace Global.System.Data.OleDb
         Implements IDisposable
 
         Private ReadOnly Inner As SqliteDataReader
+        Private ReadOnly Command As SqliteCommand
 
-        Friend Sub New(ByVal reader As SqliteDataReader)
+        Friend Sub New(ByVal reader As SqliteDataReader, ByVal command As SqliteCommand)
             Inner = reader
+            Me.Command = command
         End Sub
 
         Public ReadOnly Property HasRows As Boolean
@@ -180,12 +183,15 @@ Namespace Global.System.Data.OleDb
             Return Inner.Read()
         End Function
 
+        ' Closing also releases the command's statement, so that closing the connection after it
+        ' lets go of the database file.
         Public Sub Close()
             Inner.Close()
+            Command.Dispose()
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            Inner.Dispose()
+            Close()
         End Sub
     End Class
 
