@@ -591,6 +591,7 @@ Partial Public Class Form1
                 Loop
             End If
             myReader.Close()
+            sqlCmd.Connection.Close()
             sqlCmd.Dispose()
             sItmname = ""
             sSubitem = ""
@@ -598,7 +599,6 @@ Partial Public Class Form1
             sSubitem4 = ""
             sSubitem5 = ""
             sSubitem6 = ""
-            sqlCmd.Connection.Close()
 
             Exit Sub
 

@@ -64,7 +64,6 @@ Partial Public Class Form1
                 Dim dtCount As Long
                 dtCount = Command1.ExecuteNonQuery()
                 Command1.Dispose()
-                Command.Dispose()
                 dr.Close()
                 Dim rc As Long
                 rc = lstCnt.Items.Count - 1
@@ -83,6 +82,7 @@ Partial Public Class Form1
             ' Every path closes the check query's reader, its connection and Cnn.
             If dr IsNot Nothing Then dr.Close()
             Command.Connection.Close()
+            Command.Dispose()
             Cnn.Close()
         End Try
 

@@ -197,6 +197,7 @@ Partial Public Class Form1
                 End If
 
                 myDataReader.Close()
+                SQLCommand.Connection.Close()
                 SQLCommand.Dispose()
                 ' The cached template fields are cleared, so no template counts as selected after
                 ' the group changes.
@@ -206,7 +207,6 @@ Partial Public Class Form1
                 sSubitem4 = ""
                 sSubitem5 = ""
                 sSubitem6 = ""
-                SQLCommand.Connection.Close()
 
             Catch ex As Exception
             End Try
@@ -260,7 +260,6 @@ Partial Public Class Form1
             SQLCommandr.Parameters.AddWithValue("?", fromGroup)
             p = SQLCommandr.ExecuteNonQuery
             SQLCommandr.Dispose()
-            SQLCommand.Dispose()
             myDataReader.Close()
 
             Dim itmsCnt As Long
@@ -275,6 +274,7 @@ Partial Public Class Form1
         Finally
             ' The overlap check's own connection, and with it its reader, is closed on every path.
             SQLCommand.Connection.Close()
+            SQLCommand.Dispose()
         End Try
     End Function
 
@@ -550,8 +550,8 @@ Partial Public Class Form1
                 End While
             End If
             myDataReader.Close()
-            SQLCommand.Dispose()
             SQLCommand.Connection.Close()
+            SQLCommand.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -300,10 +300,11 @@ Partial Public Class Form1
                 dr1.Close()
                 Cmd2.Dispose()
             End If
-            Cmd2.Connection.Close()
+            Cnn.Close()
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Cnn.Close()
         End Try
     End Sub
 

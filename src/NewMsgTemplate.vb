@@ -41,8 +41,8 @@ Public Class NewMsgTemplate
             End If
             CmbGroup.Select()
             RecSO.Close()
-            cmd.Dispose()
             cmd.Connection.Close()
+            cmd.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -190,9 +190,9 @@ Public Class NewMsgTemplate
                         cb.Connection.Close()
                         Exit Sub
                     End If
-                    cb.Dispose()
                     dr.Close()
                     cb.Connection.Close()
+                    cb.Dispose()
                     strsql = "Select cATEGORY FROM mESSAGECATEGORYMASTER WHERE cATEGORY=?"
                     cmd = New OleDbCommand(strsql, Cnn)
                     cmd.Parameters.AddWithValue("@cATEGORY", CmbGroup.Text)

@@ -33,8 +33,8 @@ Public Class addGroups
                 Loop
             End If
             odrLoadShortSMS.Close()
-            cdLoadShortSMS.Dispose()
             cdLoadShortSMS.Connection.Close()
+            cdLoadShortSMS.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)

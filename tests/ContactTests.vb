@@ -137,6 +137,7 @@ Public Class ContactTests
                        Next
                        Assert.True(UI.OpenFiles() - before < 5, job.Item1 & " left files open: " & (UI.OpenFiles() - before))
                    Next
+                   Assert.Empty(UI.Messages)
                End Sub)
     End Sub
 

@@ -51,4 +51,43 @@ Public Class MessageTests
                    Assert.Equal("No group was selected.", UI.Messages.Last())
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub TemplatesAreAddedEditedAndPickedIntoAMessage()
+        UI.Run(Sub()
+                   Dim form As galnoRo.Form1 = UI.Main()
+                   Seed()
+                   ContactTests.Open(form, "trvMessages")
+                   galnoRo.Module1.ssOperation = "A"
+                   Dim dlg As galnoRo.NewMsgTemplate = galnoRo.My.MyProject.Forms.NewMsgTemplate
+                   dlg.Show()
+                   dlg.CmbGroup.Text = "Greetings"
+                   dlg.txtMessage.Text = "Welcome"
+                   UI.Invoke(dlg, "cmdOK_Click", Nothing, EventArgs.Empty)
+                   dlg.Close()
+                   ContactTests.Press(form, form.lstMsg, Array.IndexOf(ContactTests.Texts(form.lstMsg), "Welcome"))
+                   galnoRo.Module1.ssOperation = "E"
+                   dlg = galnoRo.My.MyProject.Forms.NewMsgTemplate
+                   dlg.Show()
+                   dlg.txtMessage.Text = "Welcome all"
+                   UI.Invoke(dlg, "cmdOK_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal({"Bye", "Hello", "Welcome all"}, UI.Rows("SELECT MESSAGENAME FROM MESSAGEMASTER WHERE MESSAGECATEGORY='Greetings' ORDER BY 1").Select(Function(r) r(0)))
+                   ' Create SMS: the group's templates in the order they were saved; OK puts the pressed one in the message.
+                   ContactTests.Open(form, "trvShortSMS")
+                   Dim pick As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                   AddHandler pick.Tick, Sub()
+                                             Dim list As galnoRo.importmsg = galnoRo.My.MyProject.Forms.importmsg
+                                             If Not list.Visible Then Return
+                                             pick.Stop()
+                                             Dim at As Drawing.Rectangle = list.lvwMsg.Items(2).Bounds
+                                             UI.Invoke(list, "lvwMsg_MouseDown", list.lvwMsg, New MouseEventArgs(MouseButtons.Left, 1, at.X + 2, at.Y + 2, 0))
+                                             UI.Invoke(list, "btnOK_Click", Nothing, EventArgs.Empty)
+                                         End Sub
+                   UI.Invoke(form, "tsddbtnMsgTemplate_Click", Nothing, EventArgs.Empty)
+                   UI.Invoke(form, "tsddbtnMsgTemplate_DropDownItemClicked", form.tsddbtnMsgTemplate, New ToolStripItemClickedEventArgs(New ToolStripMenuItem("Greetings")))
+                   pick.Dispose()
+                   Assert.Equal("Welcome all", form.txtSMSText.Text)
+                   Assert.Empty(UI.Messages)
+               End Sub)
+    End Sub
 End Class

@@ -81,7 +81,11 @@ Namespace Global.System.Data.OleDb
             End Using
         End Function
 
+        ' As the provider does, a disposed command forgets its connection, parameters and text.
         Public Sub Dispose() Implements IDisposable.Dispose
+            Connection = Nothing
+            Parameters.Clear()
+            CommandText = Nothing
         End Sub
 
         ''' <summary>
