@@ -38,6 +38,7 @@ Public Class addGroups
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
+            cdLoadShortSMS.Connection.Close()
         End Try
     End Sub
 
