@@ -247,7 +247,7 @@ Partial Public Class Form1
         Dim selectedItem As ListViewItem
         Dim i As Integer = 0
 
-        lstV = "lstCnt"
+        sDragSource = "lstCnt"
 
         For Each selectedItem In sender.SelectedItems
             selectedItems(i) = selectedItem
@@ -381,9 +381,9 @@ Partial Public Class Form1
         li = New ListViewItem
         myItems = e.Data.GetData("System.Windows.Forms.ListViewItem()")
         knt = 0
-        ' lstV, set by whichever ItemDrag started the drag, decides which branch runs. Dropped data
+        ' sDragSource, set by whichever ItemDrag started the drag, decides which branch runs. Dropped data
         ' that holds no list items moves no contact.
-        If lstV = "lstCnt" And myItems IsNot Nothing Then
+        If sDragSource = "lstCnt" And myItems IsNot Nothing Then
             For Each li In myItems
                 targetgr = myItems(knt).SubItems(0).Text
                 sSubitem = myItems(knt).SubItems(1).Text
@@ -417,7 +417,7 @@ Partial Public Class Form1
             tsCntEdit.Enabled = False
             tsCntDelete.Enabled = False
         End If
-        If lstV = "lstCntGrp" Then
+        If sDragSource = "lstCntGrp" Then
             If lstCntGrp.SelectedItems.Count > 0 Then
                 ' sSubitem2 is the group pressed in lstCntGrp_MouseDown, which runs before
                 ' ItemDrag. It is the group being merged. Dropping a group onto itself does
@@ -515,8 +515,8 @@ Partial Public Class Form1
 
     Private Sub lstCntGrp_ItemDrag(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles lstCntGrp.ItemDrag
 
-        ' lstV tells lstCntGrp_DragDrop to treat this drag as a group merge.
-        lstV = "lstCntGrp"
+        ' sDragSource tells lstCntGrp_DragDrop to treat this drag as a group merge.
+        sDragSource = "lstCntGrp"
         lstCntGrp.DoDragDrop(lstCntGrp.SelectedItems, DragDropEffects.Move)
 
     End Sub

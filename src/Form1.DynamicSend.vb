@@ -295,9 +295,9 @@ Partial Public Class Form1
 
         tDynamic = New System.Threading.Thread(AddressOf lfSendDynamicThread)
         tDynamic.IsBackground = True
-        ' tc is the abort flag. It must be False before the thread starts, or the worker stops
+        ' bAbort is the abort flag. It must be False before the thread starts, or the worker stops
         ' before the first row.
-        tc = False
+        bAbort = False
 
         ' The count passed is every row in lvXls, checked or not. The worker shows it as the total
         ' in "Sending n of N".
@@ -418,7 +418,7 @@ Partial Public Class Form1
                 Do While rs.Read
                     ' The abort flag is checked only between rows. The message already being sent
                     ' is finished and logged.
-                    If tc = True Then Exit Do
+                    If bAbort = True Then Exit Do
                     sMobile = rs!mobileno
                     sMessage = rs!message
                     sMessage = Replace(sMessage, "^", "'")
@@ -441,7 +441,7 @@ Partial Public Class Form1
                     setlvTopitemXls(lvwInd)
                     lvwInd = lvwInd + 1
                 Loop
-                If tc = True Then
+                If bAbort = True Then
                     rs.Close()
                     Cmd.Dispose()
                     Call lpState(0, 0, 0)
@@ -451,7 +451,7 @@ Partial Public Class Form1
                     SetcmbReset()
                     lpCtrlED(True, "")
                     ' The flag is cleared so the next send does not stop at once.
-                    tc = False
+                    bAbort = False
                     MsgBox("Sending aborted.", MsgBoxStyle.Information, strAppTitle)
                     Return Nothing
                 End If
@@ -488,7 +488,7 @@ Partial Public Class Form1
            MessageBoxIcon.Stop, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                 ' This only raises the flag. The worker notices it before its next row and does
                 ' its own cleanup, which enables Send again.
-                tc = True
+                bAbort = True
                 lpSendDYED(False)
                 Call lpState(0, 1, 0)
                 SetLvText("")

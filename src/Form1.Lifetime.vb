@@ -31,8 +31,8 @@ Partial Public Class Form1
     ''' bind before InitializeComponent.
     ''' </summary>
     Private WithEvents SerialPort As New SerialPort
-    Dim bFlashBtnClicked As Boolean = True
-    Dim bSignBtnClicked As Boolean = True
+    Dim bFlashOff As Boolean = True
+    Dim bSignOff As Boolean = True
 
     Public Sub New()
         InitializeComponent()

@@ -516,8 +516,8 @@ Partial Public Class Form1
         ' sender is used late-bound, which requires Option Strict Off.
         Dim ItemArray(sender.SelectedItems.Count - 1) As ListViewItem
         Dim i As Integer = 0
-        ' lstV records which list started the drag.
-        lstV = "lstMsg"
+        ' sDragSource records which list started the drag.
+        sDragSource = "lstMsg"
         For Each Item As ListViewItem In sender.SelectedItems
             ItemArray(i) = Item
             i += 1

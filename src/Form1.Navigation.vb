@@ -264,7 +264,7 @@ Partial Public Class Form1
                     If MsgBox("Message sending in progress. Are you sure want to exit?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Information) = MsgBoxResult.No Then
                         Exit Sub
                     Else
-                        tc = True
+                        bAbort = True
                         ' End stops the process without the normal form shutdown. The tray icon is
                         ' disposed first so it does not linger in the notification area.
                         NotifyIcon.Dispose()
@@ -279,7 +279,7 @@ Partial Public Class Form1
                 Else
                     ' With no send in progress, exit goes through the same teardown without
                     ' asking.
-                    tc = True
+                    bAbort = True
                     NotifyIcon.Dispose()
 
                     If sms.IsConnected = True Then

@@ -28,7 +28,7 @@ Partial Public Class Form1
 
             ' Returns 1 on success and -1 on any exception. Callers only test for a result > 0.
             Return 1
-        Catch GsmException As System.Exception
+        Catch ex As System.Exception
             Return -1
         End Try
 
@@ -69,7 +69,7 @@ Partial Public Class Form1
             For iCount = 1 To ival + 1
                 ' The abort flag is checked only between recipients, so a send already in progress
                 ' finishes before the abort takes effect.
-                If tc Then Exit For
+                If bAbort Then Exit For
                 If strTxt = "" Then
                     Exit For
                 End If
@@ -128,14 +128,14 @@ Partial Public Class Form1
                 End If
             Next
 
-            If tc Then
+            If bAbort Then
                 lpState(0, 0, 0)
                 SetLvText("")
                 lpSendED(True)
                 lpCtrlED(True, "")
                 ' Resetting the flag here keeps the next send from stopping at its first
                 ' recipient.
-                tc = False
+                bAbort = False
                 MsgBox("Sending aborted .", MsgBoxStyle.Information, strAppTitle)
                 Exit Sub
             End If
@@ -182,7 +182,7 @@ Partial Public Class Form1
         Try
             ' This is set before closing so a running send loop stops at its next recipient. End
             ' then terminates the process.
-            tc = True
+            bAbort = True
             If sms.IsOpen = True Then sms.Close()
 
             'Disposing NotifyIcon
@@ -191,7 +191,7 @@ Partial Public Class Form1
 
         Catch ex As Exception
             Me.NotifyIcon.Dispose()
-            tc = True
+            bAbort = True
             End
         End Try
     End Sub
@@ -204,14 +204,14 @@ Partial Public Class Form1
             If MessageBox.Show("Do you want to abort sending message(s).?", "Abort", MessageBoxButtons.YesNo, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
 
                 If optNumbers.Checked = True Then
-                    tc = True
+                    bAbort = True
                     optNumbers.Enabled = True
                     txtSMSRecipients.Enabled = True
                     cmbCntGroup.Enabled = True
                     cmbCntGroup.Enabled = True
                     txtSMSText.Enabled = True
                 ElseIf optGroups.Checked = True Then
-                    tc = True
+                    bAbort = True
                     optNumbers.Enabled = True
                     txtSMSRecipients.Enabled = True
                     cmbCntGroup.Enabled = True
@@ -435,7 +435,7 @@ Partial Public Class Form1
 
             For iCount = 1 To ival + 1
                 ' The abort flag is checked only between recipients.
-                If tc Then Exit For
+                If bAbort Then Exit For
                 If strTxt = "" Then
                     Exit For
                 End If
@@ -480,12 +480,12 @@ Partial Public Class Form1
                 End If
             Next
 
-            If tc Then
+            If bAbort Then
                 lpState(0, 0, 0)
                 SetLvText("")
                 lpSendED(True)
                 lpCtrlED(True, "")
-                tc = False
+                bAbort = False
                 MsgBox("Sending aborted.", MsgBoxStyle.Information)
                 Exit Sub
             End If

@@ -215,9 +215,9 @@ GotoLast1:
             If reader.HasRows Then
                 lpState(0, 2, 20)
                 Do While reader.Read
-                    ' tc is checked only between messages. A message already handed to
+                    ' bAbort is checked only between messages. A message already handed to
                     ' SendMultiple is not interrupted.
-                    If tc Then Exit Do
+                    If bAbort Then Exit Do
                     strNo = reader("mobileno")
                     strMsg = reader("message")
                     strMsg = Replace(strMsg, "^", "'")
@@ -248,7 +248,7 @@ GotoLast1:
                 Loop
                 lvwInd = lvwInd + 1
             End If
-            If tc Then
+            If bAbort Then
                 msgOperation = ""
                 lpState(0, 0, 0)
                 SetLvText("")
@@ -257,7 +257,7 @@ GotoLast1:
                 Cmd.Dispose()
                 Cnn.Close()
                 SetTrvNode(lfOutBoxCnt())
-                tc = False
+                bAbort = False
                 MsgBox("Sending aborted.", MsgBoxStyle.Information, strAppTitle)
                 Exit Sub
             End If
@@ -293,7 +293,7 @@ GotoLast1:
         ' As a background thread, it does not keep the process alive when the form closes.
         threadOutbox = New Threading.Thread(AddressOf lpSendOutbox)
         threadOutbox.IsBackground = True
-        tc = False
+        bAbort = False
         threadOutbox.Start()
 
     End Sub

@@ -14,9 +14,9 @@ Partial Public Class Form1
     ''' </summary>
     Sub lpgrpmsgRpt(ByVal Ctrl As System.Windows.Forms.ListView, ByVal Sentstatus As Integer)
         Dim n As Integer
-        Dim sSubitem As String = ""
+        Dim sSql As String = ""
         Dim i, Item As New ListViewItem
-        Dim conn As New OleDbCommand
+        Dim Cmd As New OleDbCommand
 
         lblCharacters.Text = ""
         lblOptions.Text = ""
@@ -32,22 +32,22 @@ Partial Public Class Form1
             ' Access reads #...# date literals month first, hence MM/dd/yyyy. From and to are both
             ' today, so only today's rows match. ISNULL(OPTION1) keeps only rows with no OPTION1
             ' value.
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
                "WHERE DT>=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND DT<=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND STATUS=TRUE" _
               & " AND ISNULL(OPTION1) ORDER BY RNO"
         ElseIf Sentstatus = 1 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
              "WHERE DT>=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND DT<=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND STATUS=FALSE" _
             & " AND ISNULL(OPTION1) ORDER BY RNO"
         ElseIf Sentstatus = 2 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
             "WHERE DT>=#" & Format(Now(), "MM\/dd\/yyyy") & "# AND DT<=#" & Format(Now(), "MM\/dd\/yyyy") & "#" _
             & " AND ISNULL(OPTION1) ORDER BY RNO"
         End If
         Try
             DBCon()
-            conn = New OleDbCommand(sSubitem, Cnn)
-            Dim reader As OleDbDataReader = conn.ExecuteReader
+            Cmd = New OleDbCommand(sSql, Cnn)
+            Dim reader As OleDbDataReader = Cmd.ExecuteReader
             If reader.HasRows = True Then
                 While reader.Read()
                     n = n + 1
@@ -81,7 +81,7 @@ Partial Public Class Form1
                 tsbtnRptExport.Enabled = False
             End If
             reader.Close()
-            conn.Dispose()
+            Cmd.Dispose()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
@@ -93,12 +93,9 @@ Partial Public Class Form1
     ''' and time.
     ''' </summary>
     Private Sub lpINSgrpSMS(ByVal sGroup As String, ByVal strMobile As String, ByVal lStatus As Integer)
-        Dim Sq As OleDbCommand
-        Dim sDate, sTime As String
-        Dim purDate As DateTime = System.DateTime.Now
-        sDate = "d"
-        sTime = "T"
-        Dim strSq As String
+        Dim Cmd As OleDbCommand
+        Dim dtNow As DateTime = System.DateTime.Now
+        Dim strSql As String
 
         ' Stores ' as ^ and " as | in the row. For example, Don't is stored as Don^t. smsTxt keeps
         ' the typed text for the recipients still to be sent to.
@@ -111,21 +108,21 @@ Partial Public Class Form1
             ' OleDb binds ? markers by position, not by name. The AddWithValue calls must stay in
             ' column order DT, TM, CUSTOMERCATE, MOBILENO, MESSAGE. STATUS is written into the
             ' text as a number.
-            strSq = "INSERT INTO GROUPMSG (DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS) " & _
+            strSql = "INSERT INTO GROUPMSG (DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS) " & _
                         "VALUES (?,?,?,?,?," & _
                          lStatus & ")"
 
-            Sq = New OleDbCommand(strSq, Cnn)
+            Cmd = New OleDbCommand(strSql, Cnn)
             ' "d" is the culture's short date pattern and "T" its long time pattern. On en-US,
             ' 9:05 in the evening becomes "9:05:00 PM".
-            Sq.Parameters.AddWithValue("@DT", purDate.ToString(sDate))
-            Sq.Parameters.AddWithValue("@TM", purDate.ToString(sTime))
-            Sq.Parameters.AddWithValue("@CUSTOMERCATE", sGroup)
-            Sq.Parameters.AddWithValue("@MOBILENO", strMobile)
-            Sq.Parameters.AddWithValue("@MESSAGE", sMsg)
-            Sq.ExecuteNonQuery()
+            Cmd.Parameters.AddWithValue("@DT", dtNow.ToString("d"))
+            Cmd.Parameters.AddWithValue("@TM", dtNow.ToString("T"))
+            Cmd.Parameters.AddWithValue("@CUSTOMERCATE", sGroup)
+            Cmd.Parameters.AddWithValue("@MOBILENO", strMobile)
+            Cmd.Parameters.AddWithValue("@MESSAGE", sMsg)
+            Cmd.ExecuteNonQuery()
 
-            Sq.Dispose()
+            Cmd.Dispose()
         Catch de As Exception
             MsgBox(de.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
@@ -137,12 +134,9 @@ Partial Public Class Form1
     ''' below does not touch strMsg.
     ''' </summary>
     Private Sub lpINSdynaSMS(ByVal sGroup As String, ByVal strMobile As String, ByVal lStatus As Integer, ByVal strMsg As String)
-        Dim Sq As OleDbCommand
-        Dim sDate, sTime As String
-        Dim purDate As DateTime = System.DateTime.Now
-        sDate = "d"
-        sTime = "T"
-        Dim strSq As String
+        Dim Cmd As OleDbCommand
+        Dim dtNow As DateTime = System.DateTime.Now
+        Dim strSql As String
 
         smsTxt = Replace(smsTxt, Chr(39), "^")
         smsTxt = Replace(smsTxt, Chr(34), "|")
@@ -150,20 +144,20 @@ Partial Public Class Form1
         Try
             DBCon()
 
-            strSq = "INSERT INTO GROUPMSG (DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS) " & _
+            strSql = "INSERT INTO GROUPMSG (DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS) " & _
                         "VALUES (?,?,?,?,?," & _
                          lStatus & ")"
 
-            Sq = New OleDbCommand(strSq, Cnn)
-            Sq.Parameters.AddWithValue("@DT", purDate.ToString(sDate))
-            Sq.Parameters.AddWithValue("@TM", purDate.ToString(sTime))
-            Sq.Parameters.AddWithValue("@CUSTOMERCATE", sGroup)
-            Sq.Parameters.AddWithValue("@MOBILENO", strMobile)
+            Cmd = New OleDbCommand(strSql, Cnn)
+            Cmd.Parameters.AddWithValue("@DT", dtNow.ToString("d"))
+            Cmd.Parameters.AddWithValue("@TM", dtNow.ToString("T"))
+            Cmd.Parameters.AddWithValue("@CUSTOMERCATE", sGroup)
+            Cmd.Parameters.AddWithValue("@MOBILENO", strMobile)
             ' strMsg is stored as passed.
-            Sq.Parameters.AddWithValue("@MESSAGE", strMsg)
-            Sq.ExecuteNonQuery()
+            Cmd.Parameters.AddWithValue("@MESSAGE", strMsg)
+            Cmd.ExecuteNonQuery()
 
-            Sq.Dispose()
+            Cmd.Dispose()
         Catch de As Exception
             MsgBox(de.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try
@@ -180,7 +174,7 @@ Partial Public Class Form1
     Private Sub btnRptsubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRptsubmit.Click
         Dim n As Integer
         Dim i, Item As New ListViewItem
-        Dim conn As New OleDbCommand
+        Dim Cmd As New OleDbCommand
 
         lblCharacters.Text = ""
         lblOptions.Text = ""
@@ -189,20 +183,20 @@ Partial Public Class Form1
 
         lv1.Items.Clear()
 
-        Dim sSubitem As String
+        Dim sSql As String
         ' Index 0 lists sent rows and 1 failed rows. Any other index, including -1 when nothing is
         ' chosen, lists all statuses.
         If cmbFilterby.SelectedIndex = 0 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
                "WHERE DT>=#" & Format(dtpFrom.Value, "MM\/dd\/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM\/dd\/yyyy") & "# AND STATUS=TRUE" _
              & " AND ISNULL(OPTION1) ORDER BY RNO"
 
         ElseIf cmbFilterby.SelectedIndex = 1 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
                "WHERE DT>=#" & Format(dtpFrom.Value, "MM\/dd\/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM\/dd\/yyyy") & "# AND STATUS=FALSE" _
              & " AND ISNULL(OPTION1) ORDER BY RNO"
         Else
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
                   "WHERE DT>=#" & Format(dtpFrom.Value, "MM\/dd\/yyyy") & "# AND DT<=#" & Format(dtpTo.Value, "MM\/dd\/yyyy") & "#" _
                 & " AND ISNULL(OPTION1) ORDER BY RNO"
         End If
@@ -210,8 +204,8 @@ Partial Public Class Form1
         Try
             Me.Cursor = Cursors.WaitCursor
             DBCon()
-            conn = New OleDb.OleDbCommand(sSubitem, Cnn)
-            Dim reader As OleDbDataReader = conn.ExecuteReader()
+            Cmd = New OleDb.OleDbCommand(sSql, Cnn)
+            Dim reader As OleDbDataReader = Cmd.ExecuteReader()
             If reader.HasRows = True Then
                 While reader.Read()
                     n = n + 1
@@ -232,7 +226,7 @@ Partial Public Class Form1
                 tsbtnRptExport.Enabled = False
             End If
             reader.Close()
-            conn.Dispose()
+            Cmd.Dispose()
             ' Closes the shared connection after the reader is done.
             Cnn.Close()
             lv1.Focus()
@@ -382,9 +376,9 @@ Partial Public Class Form1
     ''' </summary>
     Sub lpgrpmsgRpt1(ByVal Ctrl As System.Windows.Forms.ListView, ByVal Sentstatus As Integer)
         Dim n As Integer
-        Dim sSubitem As String = ""
+        Dim sSql As String = ""
         Dim i, Item As New ListViewItem
-        Dim conn As New OleDbCommand
+        Dim Cmd As New OleDbCommand
 
         lblRetryCharacters.Text = ""
         lblRetryOptions.Text = ""
@@ -392,21 +386,21 @@ Partial Public Class Form1
 
         Ctrl.Items.Clear()
         If Sentstatus = 0 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
               "WHERE STATUS=TRUE" _
              & " AND ISNULL(OPTION1) ORDER BY RNO"
         ElseIf Sentstatus = 1 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG " & _
              "WHERE STATUS=FALSE" _
             & " AND ISNULL(OPTION1) ORDER BY RNO"
         ElseIf Sentstatus = 2 Then
-            sSubitem = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG" _
+            sSql = "SELECT RNO,DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS FROM GROUPMSG" _
             & " WHERE ISNULL(OPTION1) ORDER BY RNO"
         End If
         Try
             DBCon()
-            conn = New OleDbCommand(sSubitem, Cnn)
-            Dim reader As OleDbDataReader = conn.ExecuteReader
+            Cmd = New OleDbCommand(sSql, Cnn)
+            Dim reader As OleDbDataReader = Cmd.ExecuteReader
             If reader.HasRows = True Then
                 tsbtnRsendNew.Enabled = True
                 tsbtnRabort.Enabled = False
@@ -432,7 +426,7 @@ Partial Public Class Form1
                 tsbtnRabort.Enabled = False
             End If
             reader.Close()
-            conn.Dispose()
+            Cmd.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
         End Try

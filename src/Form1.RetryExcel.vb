@@ -44,9 +44,9 @@ Partial Public Class Form1
         t3 = New Threading.Thread(AddressOf lpRSendGrp)
         ' As a background thread, the worker does not keep the process alive when the form closes.
         t3.IsBackground = True
-        ' tc is reset before the thread starts, so an abort left over from an earlier run cannot
+        ' bAbort is reset before the thread starts, so an abort left over from an earlier run cannot
         ' end this one.
-        tc = False
+        bAbort = False
         t3.Start()
     End Sub
     'resend failed msg procedure
@@ -71,7 +71,7 @@ Partial Public Class Form1
                 While mDr.Read()
                     ' The abort flag is checked only between rows, so a message already being sent
                     ' finishes before the loop stops.
-                    If tc = True Then
+                    If bAbort = True Then
                         GoTo canWhile
                     End If
                     mobno = mDr("mobileno")
@@ -109,15 +109,15 @@ canWhile:
             mDr.Close()
             mCmd.Connection.Close()
 
-            ' tc is cleared here so that the next retry does not stop at once on a stale abort.
-            If tc = True Then
+            ' bAbort is cleared here so that the next retry does not stop at once on a stale abort.
+            If bAbort = True Then
                 lpState(0, 0, 0)
                 SetLvText(("")) 'clear status
                 lpRSendED(True)
                 lpCtrlED(True, "")
                 SetlvWReset() 'reset listview
                 MsgBox("Sending aborted.", MsgBoxStyle.Information)
-                tc = False
+                bAbort = False
                 Exit Sub
             End If
 
@@ -200,7 +200,7 @@ canWhile:
     Private Sub tsbtnRabort_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbtnRabort.Click
         Try
             If MessageBox.Show("Do you want to abort sending message(s).?", "Abort", MessageBoxButtons.YesNo, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                tc = True
+                bAbort = True
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)

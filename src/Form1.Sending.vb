@@ -75,8 +75,8 @@ Partial Public Class Form1
 
             t1 = New Thread(AddressOf lpSendGrp)
             t1.IsBackground = True
-            ' tc is cleared before Start so the new worker does not see an earlier abort.
-            tc = False
+            ' bAbort is cleared before Start so the new worker does not see an earlier abort.
+            bAbort = False
             ' SelectedItem may be Nothing; lpSendGrp then queries with an empty category.
             t1.Start(cmbCntGroup.SelectedItem)
 
@@ -85,13 +85,13 @@ Partial Public Class Form1
                 lploadSimple()
                 t2 = New Thread(AddressOf lpSendFlash)
                 t2.IsBackground = True
-                tc = False
+                bAbort = False
                 t2.Start(txtSMSRecipients.Text)
             Else
                 lploadSimple()
                 t2 = New Thread(AddressOf lpSendSimple)
                 t2.IsBackground = True
-                tc = False
+                bAbort = False
                 t2.Start(txtSMSRecipients.Text)
             End If
         End If
@@ -647,9 +647,9 @@ Partial Public Class Form1
                 lpState(0, 2, 20)
                 While lReader.Read
 
-                    ' tc is the abort flag and is checked once per contact, so an abort takes
+                    ' bAbort is the abort flag and is checked once per contact, so an abort takes
                     ' effect only between contacts, never in the middle of a multi-part message.
-                    If tc Then
+                    If bAbort Then
 
                         GoTo lpByPass
                     End If
@@ -694,15 +694,15 @@ lpByPass:
             lReader.Close()
             lCmd.Dispose()
             ' On abort the list and group selection are left in place so the per-row statuses stay
-            ' visible. tc is cleared so the next send does not stop at once.
-            If tc Then
+            ' visible. bAbort is cleared so the next send does not stop at once.
+            If bAbort Then
 
                 lpState(0, 0, 0)
                 SetLvText("")
                 lpSendED(True)
                 lpCtrlED(True, "")
                 MsgBox("Sending aborted.", MsgBoxStyle.Information, strAppTitle)
-                tc = False
+                bAbort = False
                 Return
             End If
 

@@ -24,9 +24,9 @@ Partial Public Class Form1
         Dim SQLString As String
         Dim p As Integer
         Dim MCAvl As String
-        ' lstV is set by the ItemDrag handler of the list the drag started from. This branch
+        ' sDragSource is set by the ItemDrag handler of the list the drag started from. This branch
         ' handles templates dropped onto a group.
-        If lstV = "lstMsg" Then
+        If sDragSource = "lstMsg" Then
             For Each clv In myItems
                 MCAvl = myItems(x).SubItems(0).Text
                 sSubitem = myItems(x).SubItems(1).Text
@@ -60,7 +60,7 @@ Partial Public Class Form1
 
         '--- REARRANGE GROUPS ---
 
-        If lstV = "lstMsgGrp" Then
+        If sDragSource = "lstMsgGrp" Then
             If lstMsgGrp.SelectedItems.Count > 0 Then 'Rearrange Groups
                 ' Dropping a group onto itself does nothing.
                 If sSubitem2 = lstVal Then
@@ -139,7 +139,7 @@ Partial Public Class Form1
 
     Private Sub lstMsgGrp_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles lstMsgGrp.ItemDrag
         ' This marks the drag as a group drag, so the drop is treated as a merge.
-        lstV = "lstMsgGrp"
+        sDragSource = "lstMsgGrp"
         lstMsgGrp.DoDragDrop(lstMsg.SelectedItems, DragDropEffects.Move)
     End Sub
 
@@ -561,15 +561,15 @@ Partial Public Class Form1
     Private Sub tsbtnFlash_Click(sender As Object, e As EventArgs) Handles tsbtnFlash.Click
         ' The flag is True while the Flash SMS label is cleared and False while it is shown. Each
         ' click flips the flag, the image and the label together.
-        If bFlashBtnClicked Then
+        If bFlashOff Then
             tsbtnFlash.Image = My.Resources.Execute2
             tsShortSMSFlash.Text = "Flash SMS"
             tsShortSMSFlash.Font = New Font("Arial", 9, FontStyle.Italic)
-            bFlashBtnClicked = False
+            bFlashOff = False
         Else
             tsbtnFlash.Image = My.Resources.Execute
             tsShortSMSFlash.Text = ""
-            bFlashBtnClicked = True
+            bFlashOff = True
         End If
     End Sub
 
@@ -577,16 +577,16 @@ Partial Public Class Form1
 
         ' The signature is read from Options.ini (section Signature, key Sign) and appended each
         ' time the toggle turns on. Turning it off does not remove text already appended.
-        If bSignBtnClicked Then
+        If bSignOff Then
             tsBtnSign.Image = My.Resources.Signature1
             tsShortSMSSign.Text = "Signature"
-            bSignBtnClicked = False
+            bSignOff = False
             Dim SignT As String = readINI("Signature", "Sign", sEnvPath & "\drariTo2013\Options.ini")
             txtSMSText.AppendText(SignT)
         Else
             tsBtnSign.Image = My.Resources.Signature
             tsShortSMSSign.Text = ""
-            bSignBtnClicked = True
+            bSignOff = True
         End If
 
     End Sub

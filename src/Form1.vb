@@ -70,7 +70,7 @@ Partial Public Class Form1
     Private tSignal As Thread
     Private tDynamic As Thread
     Private threadOutbox As Thread
-    Dim tc As Boolean  'thread complete
+    Dim bAbort As Boolean  'set to stop the running send
     Dim smsTxt As String
     ''' <summary>
     ''' Starts at 0, a valid column index, so an unset value points at the first column rather than
@@ -89,7 +89,7 @@ Partial Public Class Form1
     ''' </summary>
     Private mintSavedHoverIndex As Integer ' for storing the location of the last index
 
-    Private lstV As String  ' For storing lvwStatus info
+    Private sDragSource As String  ' name of the list a drag started from
     ''' <summary>
     ''' Nothing until assigned. Taking its Length or indexing it before then throws
     ''' NullReferenceException.

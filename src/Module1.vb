@@ -118,18 +118,18 @@ Module Module1
 
     End Sub
 
-    Public Function lfRCountNEW(ByVal sELECTFIELD As String, ByVal tABLE As String, ByVal wHEREFIELD As String, Optional ByVal aNDFILED As String = "") As Long
-        Dim myTable As New DataSet
+    Public Function lfRCountNEW(ByVal sSelectField As String, ByVal sTable As String, ByVal sWhereField As String, Optional ByVal sAndField As String = "") As Long
+        Dim myDataSet As New DataSet
         Dim myDataAdapter As OleDb.OleDbDataAdapter
         Dim sSQL As String
-        sSQL = "SELECT " & sELECTFIELD & " FROM " & tABLE & " WHERE " & wHEREFIELD
+        sSQL = "SELECT " & sSelectField & " FROM " & sTable & " WHERE " & sWhereField
         Cnn = New OleDb.OleDbConnection(sConnString)
         Cnn.Open()
 
         myDataAdapter = New OleDb.OleDbDataAdapter(sSQL, Cnn)
-        myDataAdapter.Fill(myTable, "OLEDB Temp Table")
+        myDataAdapter.Fill(myDataSet, "OLEDB Temp Table")
         myDataAdapter.Dispose()
-        lfRCountNEW = myTable.Tables(0).Rows.Count
+        lfRCountNEW = myDataSet.Tables(0).Rows.Count
     End Function
 
     Public Sub lpLOADMSG(ByVal Ctrl As ListView, Optional ByVal sCategory As String = "")
@@ -227,19 +227,13 @@ Module Module1
     End Sub
     Public Function readINI(ByVal sSection As String, ByVal sKey As String, ByVal sFile As String) As String
         Dim sRet As New StringBuilder(500)
-        Dim lpiStringDef As String
-        Dim nSize As Int32
-        Dim lRet As Int32
-        lpiStringDef = ""
-        nSize = sRet.Capacity
-        lRet = GetPrivateProfileString(sSection, sKey, lpiStringDef, sRet, nSize, sFile)
+        GetPrivateProfileString(sSection, sKey, "", sRet, sRet.Capacity, sFile)
 
-        Return CStr(sRet.ToString)
+        Return sRet.ToString
     End Function
     Public Sub writeINI(ByVal sSection As String, ByVal sKey As String, ByVal sFile As String, ByVal sValue As String)
 
-        Dim lRet As Boolean
-        lRet = WritePrivateProfileString(sSection, sKey, sValue, sFile)
+        WritePrivateProfileString(sSection, sKey, sValue, sFile)
     End Sub
 
     Public Function lfWriteCSIDL()

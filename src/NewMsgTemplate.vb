@@ -67,7 +67,7 @@ Public Class NewMsgTemplate
         Return False
     End Function
 
-    Private Sub txtName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMessage.TextChanged
+    Private Sub txtMessage_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMessage.TextChanged
         Dim iLen As Integer
         ' Len counts UTF-16 code units. An empty message clears the counter instead of showing
         ' "GSM (0)".

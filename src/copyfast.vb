@@ -7,9 +7,9 @@ Module copyfast
     ''' </summary>
     Public Sub copyfastNow(ByVal Source As String, ByVal Destination As String, ByVal ProgressBar As ToolStripProgressBar)
         Dim Buffer As String
-        Dim ByteSLeft As Short
+        Dim BytesLeft As Short
         Dim BytePointer As Integer
-        Dim Count1, Count2, TotCount As Integer
+        Dim ChunkCount, Chunk As Integer
         'Check wether the Destination file exists or not
         If Dir(Destination) <> "" Then
             Kill(Destination)
@@ -18,13 +18,13 @@ Module copyfast
         FileOpen(1, Source, OpenMode.Binary)
         FileOpen(2, Destination, OpenMode.Binary)
         ' For example, a 45000-byte file gives 2 full chunks and a 5000-byte remainder.
-        Count1 = (LOF(1) \ (20000)) 'No of times to loop the 20k chunk
-        ByteSLeft = (LOF(1) Mod 20000) 'Leftover bytes 
+        ChunkCount = (LOF(1) \ (20000)) 'No of times to loop the 20k chunk
+        BytesLeft = (LOF(1) Mod 20000) 'Leftover bytes 
         ' In Binary mode FileGet reads as many bytes as the buffer's length.
-        Buffer = New String(Chr(0), 20000)
+        Buffer = New String(ControlChars.NullChar, 20000)
         BytePointer = 1
         ProgressBar.Maximum = LOF(1)
-        For Count2 = 1 To Count1
+        For Chunk = 1 To ChunkCount
             FileGet(1, Buffer, BytePointer)
             FilePut(2, Buffer, BytePointer)
             BytePointer = BytePointer + 20000
@@ -34,7 +34,7 @@ Module copyfast
                 ProgressBar.Value = ProgressBar.Maximum
             End If
         Next
-        Buffer = New String(Chr(0), ByteSLeft)
+        Buffer = New String(ControlChars.NullChar, BytesLeft)
         FileGet(1, Buffer, BytePointer)
         FilePut(2, Buffer, BytePointer)
         ProgressBar.Value = ProgressBar.Maximum

@@ -37,14 +37,12 @@ Public Class importmsg
 
         Try
 
-            Dim itm As Integer
             Dim lvHit As ListViewHitTestInfo = lvwMsg.HitTest(e.Location)
             lvHit.Item.SubItems.IndexOf(lvHit.SubItem)
             iItmIND = lvHit.Item.Index
 
-            itm = lvHit.Item.Index
             ' Column 1 is the Message column; column 0 holds the serial number.
-            sSubitem = lvwMsg.Items(itm).SubItems(1).Text
+            sSubitem = lvwMsg.Items(iItmIND).SubItems(1).Text
         Catch ex As Exception
 
         End Try

@@ -48,9 +48,9 @@ Public Class ContactTests
                End Sub)
     End Sub
 
-    ''' <summary>Drops the dragged items (from the list named lstV) on item target of the group list.</summary>
+    ''' <summary>Drops the dragged items (from the list named sDragSource) on item target of the group list.</summary>
     Friend Shared Sub Drop(ByVal form As galnoRo.Form1, ByVal from As String, ByVal groups As ListView, ByVal target As Integer, ByVal items() As ListViewItem)
-        UI.SetField(form, "lstV", from)
+        UI.SetField(form, "sDragSource", from)
         UI.SetField(form, "mobjHoverItem", groups.Items(target))
         Dim data As New DataObject("System.Windows.Forms.ListViewItem()", items)
         UI.Invoke(form, groups.Name & "_DragDrop", groups, New DragEventArgs(data, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))

@@ -123,7 +123,7 @@ Public Class DialogTests
                    dlg.txtSign.Text = "Regards, Ann"
                    UI.Invoke(dlg, "cmdOK_Click", Nothing, EventArgs.Empty)
                    form.txtSMSText.Text = "Hi. "
-                   UI.SetField(form, "bSignBtnClicked", True)
+                   UI.SetField(form, "bSignOff", True)
                    UI.Invoke(form, "tsBtnSign_Click", Nothing, EventArgs.Empty)
                    Assert.Equal("Hi. Regards, Ann", form.txtSMSText.Text)
                    dlg = galnoRo.My.MyProject.Forms.Signature
