@@ -356,12 +356,12 @@ Partial Public Class Form1
 
     Private Sub lstCntGrp_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstCntGrp.DragDrop
         Dim sqlString As String
-        Dim mgs, lvname As String
+        Dim sFromGroup As String
         Dim im As Integer
         Dim icmd As OleDb.OleDbCommand
-        Dim knt, js As Integer
+        Dim knt, iExisting As Integer
         Dim li As ListViewItem
-        Dim targetgr As String
+        Dim sContactName As String
 
         ' The highlight is cleared before any early exit, so a cancelled or empty drop never
         ' leaves a row coloured.
@@ -375,7 +375,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         mintSavedHoverIndex = mobjHoverItem.Index
-        Dim sSelectedlstItem As String = lstCntGrp.Items(mintSavedHoverIndex).Text
+        Dim sTargetGroup As String = lstCntGrp.Items(mintSavedHoverIndex).Text
         icmd = New OleDb.OleDbCommand()
 
         li = New ListViewItem
@@ -385,28 +385,28 @@ Partial Public Class Form1
         ' that holds no list items moves no contact.
         If sDragSource = "lstCnt" And myItems IsNot Nothing Then
             For Each li In myItems
-                targetgr = myItems(knt).SubItems(0).Text
+                sContactName = myItems(knt).SubItems(0).Text
                 sSubitem = myItems(knt).SubItems(1).Text
-                lvname = myItems(knt).SubItems(2).Text
+                sFromGroup = myItems(knt).SubItems(2).Text
                 ' The filter is built as SQL text, so single quotes are doubled to keep a name
                 ' with an apostrophe from ending the literal.
-                js = lfRCountNEW("nAME", "cUSTOMERMASTERGENERAL", "mOBILENO='" & Replace(sSubitem, "'", "''") & "' AND cUSTOMERCATE='" & Replace(sSelectedlstItem, "'", "''") & "'", "")
+                iExisting = lfRCountNEW("nAME", "cUSTOMERMASTERGENERAL", "mOBILENO='" & Replace(sSubitem, "'", "''") & "' AND cUSTOMERCATE='" & Replace(sTargetGroup, "'", "''") & "'", "")
                 ' A contact whose mobile number is already in the target group is reported and
                 ' skipped. The rest of the dragged contacts are still processed.
-                If js > 0 Then
+                If iExisting > 0 Then
                     Cursor = Cursors.Arrow
-                    MsgBox("Contact " & targetgr & " already exists in " & sSelectedlstItem & " group.", MsgBoxStyle.Critical, strAppTitle)
+                    MsgBox("Contact " & sContactName & " already exists in " & sTargetGroup & " group.", MsgBoxStyle.Critical, strAppTitle)
                 Else
                     ' OleDb binds "?" by position, so the parameters must be added in this order:
                     ' new group, mobile number, current group.
                     sqlString = "UPDATE cUSTOMERMASTERGENERAL SET cUSTOMERCATE=? WHERE mOBILENO=? AND cUSTOMERCATE=?"
                     Dim sqlCmd As New OleDbCommand(sqlString, Cnn)
-                    sqlCmd.Parameters.AddWithValue("?", sSelectedlstItem)
+                    sqlCmd.Parameters.AddWithValue("?", sTargetGroup)
                     sqlCmd.Parameters.AddWithValue("?", sSubitem)
-                    ' lvname comes from subitem 2, which holds cUSTOMERCATE because of the column
+                    ' sFromGroup comes from subitem 2, which holds cUSTOMERCATE because of the column
                     ' order used when lstCnt is filled.
-                    sqlCmd.Parameters.AddWithValue("?", lvname)
-                    Dim x As Integer = sqlCmd.ExecuteNonQuery
+                    sqlCmd.Parameters.AddWithValue("?", sFromGroup)
+                    sqlCmd.ExecuteNonQuery()
                     sqlCmd.Dispose()
                     Cnn.Close()
                 End If
@@ -422,16 +422,15 @@ Partial Public Class Form1
                 ' sSubitem2 is the group pressed in lstCntGrp_MouseDown, which runs before
                 ' ItemDrag. It is the group being merged. Dropping a group onto itself does
                 ' nothing.
-                If sSubitem2 = sSelectedlstItem Then
+                If sSubitem2 = sTargetGroup Then
                     Cursor = Cursors.Arrow
                     Exit Sub
                 End If
-                mgs = MsgBox("Do you want to merge '" & sSubitem2 & "' group with '" & sSelectedlstItem & "' group?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, strAppTitle)
-                If mgs = MsgBoxResult.No Then
+                If MsgBox("Do you want to merge '" & sSubitem2 & "' group with '" & sTargetGroup & "' group?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, strAppTitle) = MsgBoxResult.No Then
                     Exit Sub
                 End If
                 ' A True result ends the handler without reloading either list.
-                If lfMergeCntGrp(sSubitem2, sSelectedlstItem) Then
+                If lfMergeCntGrp(sSubitem2, sTargetGroup) Then
                     Exit Sub
                 End If
                 lpLOADCONTACTS(lstCnt, "")

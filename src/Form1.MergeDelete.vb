@@ -35,7 +35,7 @@ Partial Public Class Form1
                 Dim results As String
                 ' The three-way prompt applies only when at least one mobile number is in both
                 ' groups.
-                results = MsgBox("You are merging """ + fromGroup + """ group with """ + toGroup + """ group." + Chr(13) + "Some contact(s) already exists in " + toGroup + " group." + Chr(13) + Chr(13) + "Click Yes to update in merging group. No to add duplicates.", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, strAppTitle)
+                results = MsgBox("You are merging """ + fromGroup + """ group with """ + toGroup + """ group." + vbCr + "Some contact(s) already exists in " + toGroup + " group." + vbCr + vbCr + "Click Yes to update in merging group. No to add duplicates.", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, strAppTitle)
                 If results = vbYes Then
                     Call lpUPDrec(fromGroup, toGroup)
                 ElseIf results = vbNo Then
@@ -118,7 +118,7 @@ Partial Public Class Form1
 
                 strSQL = "SELECT mOBILENO,nAME FROM cUSTOMERMASTERGENERAL WHERE cUSTOMERCATE=? AND mOBILENO=?"
 
-                Dim drTopup As OleDbDataReader
+                Dim drExisting As OleDbDataReader
                 ' The lookup gets its own connection because dr is still open on Command's
                 ' connection, and an OleDb connection serves only one open reader at a time.
                 Command1.Connection = New OleDbConnection(sConnString)
@@ -130,8 +130,8 @@ Partial Public Class Form1
                 Command1.Parameters.AddWithValue("?", If(strtGroup, ""))
                 Command1.Parameters.AddWithValue("?", dr("MOBILENO").ToString())
 
-                drTopup = Command1.ExecuteReader
-                If drTopup.HasRows Then
+                drExisting = Command1.ExecuteReader
+                If drExisting.HasRows Then
                     ' The WHERE targets the destination group's row, so that row takes the source
                     ' values. The parameters below follow the placeholders in order: eight SET
                     ' values, then mobile and group for the WHERE.
@@ -172,7 +172,7 @@ Partial Public Class Form1
                     Command2.Dispose()
                 End If
 
-                drTopup.Close()
+                drExisting.Close()
                 Command1.Connection.Close()
 
             Loop
@@ -346,7 +346,7 @@ Partial Public Class Form1
 
                     ' A second confirmation is asked because the group's contacts are deleted
                     ' along with it.
-                    If MsgBox("All contact(s) under this group will be deleted permanently." + Chr(13) + "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, strAppTitle) = vbYes Then
+                    If MsgBox("All contact(s) under this group will be deleted permanently." + vbCr + "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical, strAppTitle) = vbYes Then
                         Call lpDELGroup()
                     Else
                         tsCntGrpEdit.Enabled = True

@@ -137,7 +137,7 @@ Partial Public Class Form1
                     ' dynamic SMS branch, or the placeholder there will be treated as a real
                     ' message.
                     Me.txtSMSText.Text = "Type your message here!"
-                    Me.txtSMSText.Font = New Font("Arial", CType(18, Single), FontStyle.Italic)
+                    Me.txtSMSText.Font = New Font("Arial", 18, FontStyle.Italic)
                     Me.txtSMSText.ForeColor = Color.LightGray
                     Me.lvwStatus.Items.Clear()
                 End If
@@ -161,7 +161,7 @@ Partial Public Class Form1
                     ' survives switching panels.
                     If Len(Trim(Me.txtDynamicMsg.Text)) = 0 Or Me.txtDynamicMsg.Text = "Type your message here!" Then
                         Me.txtDynamicMsg.Text = "Type your message here!"
-                        Me.txtDynamicMsg.Font = New Font("Arial", CType(18, Single), FontStyle.Italic)
+                        Me.txtDynamicMsg.Font = New Font("Arial", 18, FontStyle.Italic)
                         Me.txtDynamicMsg.ForeColor = Color.LightGray
                     End If
 

@@ -51,7 +51,7 @@ Partial Public Class Form1
             Return
         End If
         If txtSMSRecipients.Text = "" And cmbCntGroup.Text = "" Then
-            MsgBox("Enter recipient's phone number" & Chr(13) & Space(24) & "(Or) " & Chr(13) & "Select the group you wish to send.", MsgBoxStyle.Information, strAppTitle)
+            MsgBox("Enter recipient's phone number" & vbCr & Space(24) & "(Or) " & vbCr & "Select the group you wish to send.", MsgBoxStyle.Information, strAppTitle)
             txtSMSRecipients.Focus()
             Return
         End If

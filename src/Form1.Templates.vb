@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports System.Data.OleDb
 Imports System.Windows.Forms.ListView
-Imports PDUConverter
+Imports GsmComm.PduConverter
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
@@ -14,7 +14,7 @@ Partial Public Class Form1
         lstMsgGrp.EndUpdate()
         ' A drop that lands on no item only clears the highlight.
         If mobjHoverItem Is Nothing Then Exit Sub
-        mintSavedHoverIndex = DirectCast(mobjHoverItem, ListViewItem).Index
+        mintSavedHoverIndex = mobjHoverItem.Index
         Dim lstVal As String = lstMsgGrp.Items.Item(mintSavedHoverIndex).Text
         Dim SQLCommand As New OleDbCommand
         Dim LvwItem As New ListViewItem
@@ -23,17 +23,17 @@ Partial Public Class Form1
         Dim clv As ListViewItem
         Dim SQLString As String
         Dim p As Integer
-        Dim MCAvl As String
+        Dim sTemplateName As String
         ' sDragSource is set by the ItemDrag handler of the list the drag started from. This branch
         ' handles templates dropped onto a group.
         If sDragSource = "lstMsg" Then
             For Each clv In myItems
-                MCAvl = myItems(x).SubItems(0).Text
+                sTemplateName = myItems(x).SubItems(0).Text
                 sSubitem = myItems(x).SubItems(1).Text
                 ' A template name must stay unique within a group, so a template whose name
                 ' already exists in the target is not moved. Quotes are doubled because the values
                 ' are embedded in the filter text.
-                p = lfRCountNEW("mESSAGENAME", "mESSAGEMASTER", "mESSAGENAME='" & Replace(Trim(MCAvl), "'", "''") & "' AND mESSAGECATEGORY='" & Replace(lstVal, "'", "''") & "'", "")
+                p = lfRCountNEW("mESSAGENAME", "mESSAGEMASTER", "mESSAGENAME='" & Replace(Trim(sTemplateName), "'", "''") & "' AND mESSAGECATEGORY='" & Replace(lstVal, "'", "''") & "'", "")
                 If p > 0 Then
                     Me.Cursor = Cursors.Arrow
                     MsgBox("This template already exists in " & lstVal & " group.", MsgBoxStyle.Critical, strAppTitle)
@@ -45,7 +45,7 @@ Partial Public Class Form1
                     SQLString = "UPDATE mESSAGEMASTER SET mESSAGECATEGORY=? WHERE mESSAGENAME=? AND  mESSAGECATEGORY=?"
                     SQLCommand = New OleDbCommand(SQLString, Cnn)
                     SQLCommand.Parameters.AddWithValue("?", lstVal)
-                    SQLCommand.Parameters.AddWithValue("?", MCAvl)
+                    SQLCommand.Parameters.AddWithValue("?", sTemplateName)
                     SQLCommand.Parameters.AddWithValue("?", sSubitem)
                     p = SQLCommand.ExecuteNonQuery()
                     SQLCommand.Dispose()
@@ -67,13 +67,10 @@ Partial Public Class Form1
                     Me.Cursor = Cursors.Arrow
                     Exit Sub
                 End If
-                Dim MGAns As String 'Msg Grp
-                MGAns = MsgBox("Do you want to merge '" & sSubitem2 & "' group with '" & lstVal & "' group?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, strAppTitle)
-                If MGAns = vbNo Then Exit Sub
+                If MsgBox("Do you want to merge '" & sSubitem2 & "' group with '" & lstVal & "' group?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, strAppTitle) = vbNo Then Exit Sub
                 ' The lists are reloaded unless the merge returns True. Yes, No and Cancel all
                 ' leave it False.
-                Dim Mgy = lfMergeMsgGrp(sSubitem2, lstVal)
-                If Mgy = True Then Exit Sub
+                If lfMergeMsgGrp(sSubitem2, lstVal) Then Exit Sub
                 lpLOADMSG(lstMsg, "")
                 lpLOADMSGGRP(lstMsgGrp)
             End If
@@ -126,7 +123,7 @@ Partial Public Class Form1
                 ' BeginUpdate/EndUpdate batch the clear and the recolour into a single repaint.
                 lstMsgGrp.BeginUpdate()
                 ClearLVHighlight(lstMsgGrp)
-                With DirectCast(mobjHoverItem, ListViewItem)
+                With mobjHoverItem
                     .BackColor = Color.Beige
                     .ForeColor = Color.Black
                 End With
@@ -165,18 +162,18 @@ Partial Public Class Form1
     End Sub
 
     Private Sub lstMsgGrp_MouseDown(sender As Object, e As MouseEventArgs) Handles lstMsgGrp.MouseDown
-        Dim myDT As ListViewHitTestInfo
+        Dim lvhti As ListViewHitTestInfo
         ' These are reset first because clicking empty space makes HitTest return no item. The
         ' resulting exception is swallowed, leaving them empty.
         sSubitem2 = ""
         iItmIND = 0
         If e.Button = MouseButtons.Left Then
             Try
-                myDT = lstMsgGrp.HitTest(e.Location)
-                myDT.Item.SubItems.IndexOf(myDT.SubItem)
-                iItmIND = myDT.Item.Index
+                lvhti = lstMsgGrp.HitTest(e.Location)
+                lvhti.Item.SubItems.IndexOf(lvhti.SubItem)
+                iItmIND = lvhti.Item.Index
                 sSubitem2 = lstMsgGrp.Items.Item(iItmIND).Text
-                Dim SQLJob As New ListViewItem
+                Dim lstItem As New ListViewItem
                 Dim LvwItem As New ListViewItem
                 Dim SQLCommand As New OleDbCommand
                 Dim iImage As Integer
@@ -191,8 +188,8 @@ Partial Public Class Form1
                 myDataReader = SQLCommand.ExecuteReader
                 If myDataReader.HasRows Then
                     While myDataReader.Read
-                        SQLJob = lstMsg.Items.Add(myDataReader.Item("mESSAGENAME"))
-                        SQLJob.SubItems.Add(myDataReader.Item("mESSAGECATEGORY"))
+                        lstItem = lstMsg.Items.Add(myDataReader.Item("mESSAGENAME"))
+                        lstItem.SubItems.Add(myDataReader.Item("mESSAGECATEGORY"))
                     End While
                 End If
 
@@ -236,9 +233,7 @@ Partial Public Class Form1
             myDataReader = SQLCommand.ExecuteReader
             If myDataReader.HasRows = True Then
                 Me.Cursor = Cursors.Arrow
-                ' AbortRetryIgnore (2) plus OkCancel (1) adds up to 3, which is YesNoCancel. The
-                ' Yes, No and Cancel checks below rely on that sum.
-                op = MsgBox("You are merging """ & fromGroup & """ group with """ & toGroup & """ group." + vbCr + "Some contact(s) already exists in " & toGroup & " group." + vbCr + vbCr + "Click Yes to update in merging group. No to add duplicates.", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Information, strAppTitle)
+                op = MsgBox("You are merging """ & fromGroup & """ group with """ & toGroup & """ group." + vbCr + "Some contact(s) already exists in " & toGroup & " group." + vbCr + vbCr + "Click Yes to update in merging group. No to add duplicates.", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Information, strAppTitle)
                 If op = vbYes Then 'Update the duplicate contacts
                     Call lpUPDrec(fromGroup, toGroup)
                     Exit Function
@@ -408,12 +403,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub tsMsgGrpDelete_Click(sender As Object, e As EventArgs) Handles tsMsgGrpDelete.Click
-        Dim iSelItem As Integer
+        Dim iTemplateCount As Integer
         Dim Ans As String
         Try
             ' The second column is read as a number. Val turns non-numeric or empty text into 0,
             ' and such groups are deleted after only one confirmation.
-            iSelItem = Val(lstMsgGrp.Items.Item(lstMsgGrp.SelectedItems.Item(0).Index).SubItems(1).Text)
+            iTemplateCount = Val(lstMsgGrp.Items.Item(lstMsgGrp.SelectedItems.Item(0).Index).SubItems(1).Text)
             If lstMsgGrp.Items.Count > 0 Then
                 lstMsgGrp.HideSelection = False
 
@@ -421,7 +416,7 @@ Partial Public Class Form1
                 If Ans = vbYes Then
                     ' A count above zero adds a warning that the group's templates will be deleted
                     ' too.
-                    If iSelItem > 0 Then
+                    If iTemplateCount > 0 Then
                         If MsgBox("All template(s) under this group will be deleted permanently." + vbCr + "Do you want to continue?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, strAppTitle) = MsgBoxResult.Yes Then
                             Call lpDELMsgGroup()
                         Else
