@@ -33,7 +33,7 @@ Partial Public Class Form1
 
         Try
 
-            CallInitializePBInThread(0, cnt2, 10, 0, "Sending...", 0)
+            CallInitializePBInThread(0, cnt2, 10, 0, "Sending...", ProgressBarStyle.Blocks)
 
             s1 = ""
             for i = 0 to cnt2 - 1
@@ -68,7 +68,7 @@ Partial Public Class Form1
                     If objPdu Is Nothing = False Then lpINSdynaSMS("Dynamic SMS", sMobile, 1, s1)
 1:
             Next
-            InitializePB(0, 0, 10, 0, "Completed..", 0)
+            InitializePB(0, 0, 10, 0, "Completed..", ProgressBarStyle.Blocks)
             Return Nothing
 
         Catch ex As Exception
@@ -128,10 +128,9 @@ Partial Public Class Form1
                 If lvR.FocusedItem.Selected = True Then
                     lvR.HideSelection = False
                     strv = MsgBox("Are you sure want to delete selected record(s)?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strAppTitle)
-                    ' 6 is the value MsgBox returns for Yes.
-                    If strv = 6 Then
+                    If strv = MsgBoxResult.Yes Then
                         Call lpDELretry(lvR, 6)
-                        Call lpgrpmsgRpt1(lvR, 1)
+                        Call lpgrpmsgRetry(lvR, 1)
                     Else
                         If lvR.SelectedItems.Count = 1 Then
                             tsbtnDelmsg.Enabled = True
@@ -216,7 +215,7 @@ Partial Public Class Form1
         pnlRetryFailed.Visible = True
         pnlRetryFailed.Dock = DockStyle.Fill
         ' The failed list is not reloaded while a send is running.
-        If msgOperation <> "S" Then Call lpgrpmsgRpt1(lvR, 1)
+        If msgOperation <> "S" Then Call lpgrpmsgRetry(lvR, 1)
         tsbtnDelmsg.Enabled = False
         tsbtnAbortDynamic.Enabled = False
 
@@ -230,7 +229,7 @@ Partial Public Class Form1
     Private Sub lpDynamicStart()
         Dim i As Integer
         Dim Cmd As New OleDb.OleDbCommand
-        Dim Dtstr As String
+        Dim sStoredMsg As String
         Dim icol As Integer
         ' The mobile-number column index comes from cmbColumns. Text that is not a number gives
         ' column 0.
@@ -268,11 +267,11 @@ Partial Public Class Form1
                             Exit Sub
                         End If
                     Loop
-                    Dtstr = vmsg
+                    sStoredMsg = vmsg
                     ' ' and " are stored as ^ and |. lfSendDynamicThread maps them back, so the
                     ' two replacements must stay paired.
-                    Dtstr = Replace(Dtstr, "'", "^")
-                    Dtstr = Replace(Dtstr, Chr(34), "|")
+                    sStoredMsg = Replace(sStoredMsg, "'", "^")
+                    sStoredMsg = Replace(sStoredMsg, Chr(34), "|")
 
 
                     vmob = .Items(row).SubItems(icol).Text
@@ -282,7 +281,7 @@ Partial Public Class Form1
                     Cmd.Parameters.AddWithValue("@DT", vdat.ToString(Dt))
                     Cmd.Parameters.AddWithValue("@TM", vdat.ToString(Tm))
                     Cmd.Parameters.AddWithValue("@MOBILENO", vmob)
-                    Cmd.Parameters.AddWithValue("@MESSAGE", Dtstr)
+                    Cmd.Parameters.AddWithValue("@MESSAGE", sStoredMsg)
                     Cmd.ExecuteNonQuery()
 
                 End If
@@ -310,7 +309,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Function lfDMSGvalidate(ByVal sMessage As String) As Boolean
         Dim i, j As Integer
-        Dim s1, s2, s3, mob As String
+        Dim s1, s2, s3, sColVal As String
         Dim col As Integer
         Try
 
@@ -328,8 +327,8 @@ Partial Public Class Form1
                 s3 = Mid(s1, i, j - i + 1)
                 s2 = Replace(s3, "»", "")
                 Integer.TryParse(s2, col)
-                mob = lvXls.Items(0).SubItems(col).Text
-                s1 = Replace(s1, "»" & s2 & "»", mob)
+                sColVal = lvXls.Items(0).SubItems(col).Text
+                s1 = Replace(s1, "»" & s2 & "»", sColVal)
                 i = InStr(1, s1, "»")
                 If j = 0 Then Exit Function
             Loop
@@ -405,7 +404,7 @@ Partial Public Class Form1
 
         Try
             lpSendDYED(False)
-            lpState(0, 2, 20)
+            lpState(0, ProgressBarStyle.Marquee, 20)
             lpCtrlED(True, "S")
             Dim sMessage As String = ""
             ' lvwInd is the 1-based position shown in "Sending n of N" and used to scroll lvXls.
@@ -426,7 +425,7 @@ Partial Public Class Form1
                     ' strailString is added after the quotes are restored, so it is part of every
                     ' message that is sent and logged.
                     sMessage = sMessage + strailString
-                    SetLvText("Sending " & lvwInd & " of " & ifieldCnt)
+                    SetStatusText("Sending " & lvwInd & " of " & ifieldCnt)
                     msgPDU = CreateConcatMessage(sMessage, sMobile, False, False)
                     ' When no PDU is built, nothing is logged for that row, but the counter still
                     ' moves on.
@@ -444,8 +443,8 @@ Partial Public Class Form1
                 If bAbort = True Then
                     rs.Close()
                     Cmd.Dispose()
-                    Call lpState(0, 0, 0)
-                    SetLvText("")
+                    Call lpState(0, ProgressBarStyle.Blocks, 0)
+                    SetStatusText("")
                     lpSendDYED(True)
                     SetlvClear()
                     SetcmbReset()
@@ -458,8 +457,8 @@ Partial Public Class Form1
             End If
             rs.Close()
             Cmd.Dispose()
-            Call lpState(0, 0, 0)
-            SetLvText("")
+            Call lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("")
             lpSendDYED(True)
             SetlvClear()
             SetcmbReset()
@@ -467,8 +466,8 @@ Partial Public Class Form1
             MsgBox("Completed.", MsgBoxStyle.Information, strAppTitle)
             Return Nothing
         Catch ex As Exception
-            Call lpState(0, 0, 0)
-            SetLvText("")
+            Call lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("")
             lpSendDYED(True)
             lpAbortDYED(False)
             lpBrowseDYED(True)
@@ -490,8 +489,8 @@ Partial Public Class Form1
                 ' its own cleanup, which enables Send again.
                 bAbort = True
                 lpSendDYED(False)
-                Call lpState(0, 1, 0)
-                SetLvText("")
+                Call lpState(0, ProgressBarStyle.Continuous, 0)
+                SetStatusText("")
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
@@ -505,8 +504,7 @@ Partial Public Class Form1
                 If lv1.FocusedItem.Selected = True Then
                     lv1.HideSelection = False
                     strv = MsgBox("Are you sure want to delete selected record(s)?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, strAppTitle)
-                    ' 6 is the value MsgBox returns for Yes.
-                    If strv = 6 Then
+                    If strv = MsgBoxResult.Yes Then
                         Call lpDELrpt()
                         tsbtnRptDelete.Enabled = False
                     Else

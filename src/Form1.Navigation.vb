@@ -253,7 +253,7 @@ Partial Public Class Form1
                 ' current state.
                 If msgOperation <> "S" Then
                     Me.pnlRetryFailed.Dock = DockStyle.Fill
-                    Call lpgrpmsgRpt1(Me.lvR, 1)
+                    Call lpgrpmsgRetry(Me.lvR, 1)
                     Me.tsbtnDelmsg.Enabled = False
                 End If
                 Me.Cursor = Cursors.Arrow

@@ -52,8 +52,8 @@ Partial Public Class Form1
 
         lpCtrlED(False, "S")
         lpSendED(False)
-        lpState(0, 2, 20)
-        SetLvText("Preparing to send..")
+        lpState(0, ProgressBarStyle.Marquee, 20)
+        SetStatusText("Preparing to send..")
         Try
             Do
                 ' Commas are counted in txtSMSRecipients.Text, not in sRecepients, so the loop
@@ -79,8 +79,8 @@ Partial Public Class Form1
                 ' No comma left means this is the last entry. It is sent and the loop ends.
                 If i = 0 Then
                     ' Ensure last record is sent
-                    lpState(0, 2, 20)
-                    SetLvText("Sending  " & strTxt)
+                    lpState(0, ProgressBarStyle.Marquee, 20)
+                    SetStatusText("Sending  " & strTxt)
                     SetLvSuccess2("Sending..", lvwInd2)
                     pdus = CreateConcatMessage(smsTxt & strailString, strTxt, False, False)
                     ' When no PDUs are built, the row keeps "Sending.." and nothing is logged.
@@ -100,8 +100,8 @@ Partial Public Class Form1
                     ' strSub = "111", and the rest is "222". A trailing comma leaves strTxt empty,
                     ' which ends the loop above.
                     Dim strSub As String = Mid$(strTxt, iLen, i - 1)
-                    lpState(0, 2, 20)
-                    SetLvText("Sending  " & strSub)
+                    lpState(0, ProgressBarStyle.Marquee, 20)
+                    SetStatusText("Sending  " & strSub)
                     SetLvSuccess2("Sending..", lvwInd2)
                     pdus = CreateConcatMessage(smsTxt & strailString, strSub, False, False)
                     If Not pdus Is Nothing Then
@@ -129,8 +129,8 @@ Partial Public Class Form1
             Next
 
             If bAbort Then
-                lpState(0, 0, 0)
-                SetLvText("")
+                lpState(0, ProgressBarStyle.Blocks, 0)
+                SetStatusText("")
                 lpSendED(True)
                 lpCtrlED(True, "")
                 ' Resetting the flag here keeps the next send from stopping at its first
@@ -139,21 +139,21 @@ Partial Public Class Form1
                 MsgBox("Sending aborted .", MsgBoxStyle.Information, strAppTitle)
                 Exit Sub
             End If
-            lpState(0, 0, 0)
-            SetLvText("Finish sending.")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("Finish sending.")
             lpSendED(True)
             lpCtrlED(True, "")
 
 
             MsgBox("Completed .", MsgBoxStyle.Information, strAppTitle)
-            SetLvText("")
+            SetStatusText("")
 
         Catch ex As Exception
-            lpState(0, 0, 0)
-            SetLvText("Error.")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("Error.")
             lpSendED(True)
             lpCtrlED(True, "")
-            t2.Abort()
+            tNumbers.Abort()
 
         End Try
 
@@ -163,9 +163,7 @@ Partial Public Class Form1
 
         ' String.Format throws FormatException when text refers to more placeholders than args
         ' supplies.
-        Dim result = String.Format(text, args)
-
-        Return result
+        Return String.Format(text, args)
 
     End Function
 
@@ -241,18 +239,18 @@ Partial Public Class Form1
             stoolstripbtn.DropDownItems.Clear()
             stoolstripbtn.DropDown.Font = New Font(stoolstripbtn.DropDown.Font, FontStyle.Regular)
             DBCon()
-            Dim Cmd2 As New OleDbCommand("Select category from MessageCategoryMaster", Cnn)
-            Dim dr1 As OleDbDataReader = Cmd2.ExecuteReader
-            If dr1.HasRows Then
-                While dr1.Read
-                    stoolstripbtn.DropDownItems.Add(dr1.Item("Category"))
+            Dim Cmd As New OleDbCommand("Select category from MessageCategoryMaster", Cnn)
+            Dim dr As OleDbDataReader = Cmd.ExecuteReader
+            If dr.HasRows Then
+                While dr.Read
+                    stoolstripbtn.DropDownItems.Add(dr.Item("Category"))
                 End While
-                dr1.Close()
-                Cmd2.Dispose()
+                dr.Close()
+                Cmd.Dispose()
                 Cnn.Close()
             Else
-                dr1.Close()
-                Cmd2.Dispose()
+                dr.Close()
+                Cmd.Dispose()
                 Cnn.Close()
             End If
         Catch ex As Exception
@@ -266,7 +264,7 @@ Partial Public Class Form1
         ' only once per empty selection.
         If bRes = False Then
             bRes = True
-            MsgBox("No message(s) under this group. Select another group.", 64, strAppTitle)
+            MsgBox("No message(s) under this group. Select another group.", MsgBoxStyle.Information, strAppTitle)
         End If
     End Sub
 
@@ -275,30 +273,30 @@ Partial Public Class Form1
             ' The category is passed lower-cased.
             Dim msgcatagory As String = LCase(e.ClickedItem.Text)
             DBCon()
-            Dim Cmd2 As New OleDbCommand("sELECT mESSAGENAME FROM mESSAGEMASTER wHERE mESSAGECATEGORY=? oRDER bY rNO", Cnn)
+            Dim Cmd As New OleDbCommand("sELECT mESSAGENAME FROM mESSAGEMASTER wHERE mESSAGECATEGORY=? oRDER bY rNO", Cnn)
             ' OLE DB parameters are positional. The name "?" is ignored, and the order must match
             ' the placeholders.
-            Cmd2.Parameters.AddWithValue("?", msgcatagory)
-            Dim dr1 As OleDbDataReader = Cmd2.ExecuteReader
+            Cmd.Parameters.AddWithValue("?", msgcatagory)
+            Dim dr As OleDbDataReader = Cmd.ExecuteReader
             ' Row numbers in the template list start at 1.
             Dim ind As Int64 = 1
             importmsg.lvwMsg.Items.Clear()
-            If dr1.HasRows Then
+            If dr.HasRows Then
                 sIdentify = "Compose"
-                While dr1.Read
+                While dr.Read
                     Dim itmref As ListViewItem = importmsg.lvwMsg.Items.Add(ind)
-                    itmref.SubItems.Add(dr1.Item("mESSAGENAME"))
+                    itmref.SubItems.Add(dr.Item("mESSAGENAME"))
                     ind = ind + 1
                 End While
                 ' ShowDialog blocks, so the reader stays open until the dialog closes.
                 importmsg.ShowDialog()
-                dr1.Close()
-                Cmd2.Dispose()
+                dr.Close()
+                Cmd.Dispose()
 
             Else
                 bRes = False
-                dr1.Close()
-                Cmd2.Dispose()
+                dr.Close()
+                Cmd.Dispose()
             End If
             Cnn.Close()
 
@@ -313,12 +311,12 @@ Partial Public Class Form1
             Me.Cursor = Cursors.WaitCursor
             ' This app's connection is closed before the database file is copied.
             Cnn.Close()
-            Dim fl As New FolderBrowserDialog
-            fl.Description = "Select back folder"
-            If fl.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Dim folderDialog As New FolderBrowserDialog
+            folderDialog.Description = "Select back folder"
+            If folderDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Me.statUslabel.Text = "Taking backup.."
                 ' The copy is always named Data.MDB in the chosen folder.
-                copyfast.copyfastNow(Application.StartupPath & "\DATA.mdb", fl.SelectedPath & "\Data.MDB", statusPbar)
+                copyfast.copyfastNow(Application.StartupPath & "\DATA.mdb", folderDialog.SelectedPath & "\Data.MDB", statusPbar)
                 Me.statUslabel.Text = "Completed.."
                 MsgBox("Backup complete.!", MsgBoxStyle.Information)
                 Me.statUslabel.Text = ""
@@ -333,8 +331,8 @@ Partial Public Class Form1
 
     Private Sub lpBackup()
 
-        SetLvText("Backup process ...")
-        lpState(20, 2, 25)
+        SetStatusText("Backup process ...")
+        lpState(20, ProgressBarStyle.Marquee, 25)
         ' The name holds today's date as yyyyMMdd, and overwrite is True, so a second backup on
         ' the same day replaces the first.
         File.Copy(Application.StartupPath & "\DATA.mdb", String.Format("D:\DATA{0:yyyyMMdd}.mdb", DateTime.Today), True)
@@ -419,12 +417,12 @@ Partial Public Class Form1
         itmRef = New ListViewItem
 
         lpSendED(False)
-        lpState(0, 2, 20)
+        lpState(0, ProgressBarStyle.Marquee, 20)
         lvwInd2 = 0
 
         Try
             lpCtrlED(False, "S")
-            SetLvText("Preparing to send..")
+            SetStatusText("Preparing to send..")
             Do
                 iloop = InStr(iloop + 1, txtSMSRecipients.Text, ",")
                 If iloop = 0 Then Exit Do Else ival = ival + 1
@@ -444,8 +442,8 @@ Partial Public Class Form1
                 cnt = cnt + 1
                 If i = 0 Then
                     ' Ensure last record is sent
-                    lpState(0, 2, 20)
-                    SetLvText("Sending  " & strTxt)
+                    lpState(0, ProgressBarStyle.Marquee, 20)
+                    SetStatusText("Sending  " & strTxt)
                     SetLvSuccess2("Sending..", lvwInd2)
                     If SendSingelFlash(strTxt) > 0 Then
                         SetLvSuccess3("Sent", lvwInd2)
@@ -457,8 +455,8 @@ Partial Public Class Form1
                     Exit For
                 Else
                     Dim strSub As String = Mid$(strTxt, iLen, i - 1)
-                    lpState(0, 2, 20)
-                    SetLvText("Sending  " & strSub)
+                    lpState(0, ProgressBarStyle.Marquee, 20)
+                    SetStatusText("Sending  " & strSub)
                     SetLvSuccess2("Sending..", lvwInd2)
                     If SendSingelFlash(strSub) > 0 Then
                         SetLvSuccess3("Sent", lvwInd2)
@@ -481,16 +479,16 @@ Partial Public Class Form1
             Next
 
             If bAbort Then
-                lpState(0, 0, 0)
-                SetLvText("")
+                lpState(0, ProgressBarStyle.Blocks, 0)
+                SetStatusText("")
                 lpSendED(True)
                 lpCtrlED(True, "")
                 bAbort = False
                 MsgBox("Sending aborted.", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            lpState(0, 0, 0)
-            SetLvText("Finished.")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("Finished.")
             lpSendED(True)
             lpCtrlED(True, "")
             MsgBox("Completed .", MsgBoxStyle.Information, strAppTitle)
@@ -498,11 +496,11 @@ Partial Public Class Form1
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
-            lpState(0, 0, 0)
-            SetLvText("Error.")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("Error.")
             lpSendED(True)
             lpCtrlED(True, "")
-            t2.Abort()
+            tNumbers.Abort()
         End Try
 
     End Sub

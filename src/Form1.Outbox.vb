@@ -18,11 +18,11 @@ Partial Public Class Form1
     ''' 'Outbox'. Nothing is sent here; lpSendOutbox sends the rows later.
     ''' </summary>
     Private Sub tsbtnsendOutbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnsendOutbox.Click
-        Dim dtCnt As Integer, lngspc As Long, lngPnt, lngPntLast As Integer
+        Dim dtCnt As Integer, lngCommas As Long, lngPnt, lngPntLast As Integer
         Dim strSQL As String
         Dim sp, ep As Integer
-        Dim strMsg, strNo As String
-        Dim stfNo As Long
+        Dim strNoList, strNo As String
+        Dim lngComma As Long
         Dim strItem As String
         Dim intIlvw As Integer
         ' msgOperation is "S" from the moment tsBtnForward starts the send thread until
@@ -45,7 +45,7 @@ Partial Public Class Form1
         End If
 
         smsTxt = txtSMSText.Text : txtSMSText.Focus()
-        Dim lm As New OleDbCommand
+        Dim Cmd As New OleDbCommand
         Dim lv As New ListViewItem("LstOutbox")
         Dim dtDate As Date = Date.Now
         Dim vt, vtt As String
@@ -69,12 +69,12 @@ Partial Public Class Form1
                             "(DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS,OPTION1) " & _
                             "VALUES ('" & dtDate.ToString(vt) & "','" & dtDate.ToString(vtt) & "'," & _
                             "?,?,?,FALSE,'Outbox'" & ")"
-                lm = New OleDbCommand(strSQL, Cnn)
+                Cmd = New OleDbCommand(strSQL, Cnn)
                 ' Appending "" binds an empty string instead of Nothing when no group is selected.
-                lm.Parameters.AddWithValue("@CUSTOMERCATE", CStr(cmbCntGroup.SelectedItem) & "")
-                lm.Parameters.AddWithValue("@MOBILENO", strItem)
-                lm.Parameters.AddWithValue("@MESSAGE", smsTxt)
-                lm.ExecuteNonQuery()
+                Cmd.Parameters.AddWithValue("@CUSTOMERCATE", CStr(cmbCntGroup.SelectedItem) & "")
+                Cmd.Parameters.AddWithValue("@MOBILENO", strItem)
+                Cmd.Parameters.AddWithValue("@MESSAGE", smsTxt)
+                Cmd.ExecuteNonQuery()
             Next
             lvwStatus.Items.Clear()
             cmbCntGroup.SelectedIndex = -1
@@ -88,43 +88,43 @@ Partial Public Class Form1
                 sp = ep + 1
                 ep = InStr(sp, txtSMSRecipients.Text, ",")
                 If ep = 0 Then Exit Do
-                lngspc = lngspc + 1
+                lngCommas = lngCommas + 1
             Loop
             lngPnt = 1
-            strMsg = txtSMSRecipients.Text
+            strNoList = txtSMSRecipients.Text
             DBCon()
-            For lngPntLast = 1 To lngspc + 1
+            For lngPntLast = 1 To lngCommas + 1
                 ' A trailing comma leaves an empty remainder. For example, "111,222," ends here
                 ' after two inserts.
-                If strMsg = "" Then ' checks for string in the Nos.collection
+                If strNoList = "" Then ' checks for string in the Nos.collection
                     GoTo GotoLast1
                 End If
-                stfNo = InStr(strMsg, ",")
+                lngComma = InStr(strNoList, ",")
                 dtCnt = dtCnt + 1
                 ' When no comma is left, the remainder is the last number. It is inserted whole.
-                If stfNo = 0 Then ' inserting the last No. when no comma is left
+                If lngComma = 0 Then ' inserting the last No. when no comma is left
                     '
                     strSQL = "INSERT INTO GROUPMSG " & _
                              "(DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS,OPTION1) " & _
                              "VALUES ('" & dtDate.ToString(vt) & "','" & dtDate.ToString(vtt) & "',' '," & _
                              "?,?,FALSE,'Outbox')"
-                    lm = New OleDbCommand(strSQL, Cnn)
-                    lm.Parameters.AddWithValue("@MOBILENO", strMsg)
-                    lm.Parameters.AddWithValue("@MESSAGE", smsTxt)
-                    lm.ExecuteNonQuery()
+                    Cmd = New OleDbCommand(strSQL, Cnn)
+                    Cmd.Parameters.AddWithValue("@MOBILENO", strNoList)
+                    Cmd.Parameters.AddWithValue("@MESSAGE", smsTxt)
+                    Cmd.ExecuteNonQuery()
                     GoTo GotoLast1
                 End If
 
-                strNo = Mid(strMsg, lngPnt, stfNo - 1)
+                strNo = Mid(strNoList, lngPnt, lngComma - 1)
                 strSQL = "INSERT INTO GROUPMSG " & _
                          "(DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS,OPTION1) " & _
                          "VALUES ('" & dtDate.ToString(vt) & "','" & dtDate.ToString(vtt) & "',' ',?,?,FALSE,'Outbox')"
-                lm = New OleDbCommand(strSQL, Cnn)
-                lm.Parameters.AddWithValue("@MOBILENO", strNo)
-                lm.Parameters.AddWithValue("@MESSAGE", smsTxt)
-                lm.ExecuteNonQuery()
-                strNo = Mid(strMsg, stfNo + 1)
-                strMsg = strNo : sp = stfNo + 1
+                Cmd = New OleDbCommand(strSQL, Cnn)
+                Cmd.Parameters.AddWithValue("@MOBILENO", strNo)
+                Cmd.Parameters.AddWithValue("@MESSAGE", smsTxt)
+                Cmd.ExecuteNonQuery()
+                strNo = Mid(strNoList, lngComma + 1)
+                strNoList = strNo : sp = lngComma + 1
             Next
             'next Outbox RECORD INSERT
 GotoLast1:
@@ -133,7 +133,7 @@ GotoLast1:
             MsgBox("Sent to Outbox.", MsgBoxStyle.Information)
         End If
         ' Only the last command created is disposed here.
-        lm.Dispose()
+        Cmd.Dispose()
         SetTrvNode(lfOutBoxCnt())
     End Sub
 
@@ -207,13 +207,13 @@ GotoLast1:
         lvwInd = 0
         Try
             lpSendOutED(False) ' enb/disb buttons
-            lpState(0, 2, 20)
-            SetLvText("Preparing to send..")
+            lpState(0, ProgressBarStyle.Marquee, 20)
+            SetStatusText("Preparing to send..")
             DBCon()
             Cmd = New OleDbCommand("select MOBILENO,MESSAGE,RNO FROM GROUPMSG WHERE OPTION1='Outbox' AND STATUS=FALSE ORDER BY RNO", Cnn)
             reader = Cmd.ExecuteReader
             If reader.HasRows Then
-                lpState(0, 2, 20)
+                lpState(0, ProgressBarStyle.Marquee, 20)
                 Do While reader.Read
                     ' bAbort is checked only between messages. A message already handed to
                     ' SendMultiple is not interrupted.
@@ -223,7 +223,7 @@ GotoLast1:
                     strMsg = Replace(strMsg, "^", "'")
                     strMsg = Replace(strMsg, "|", """")
                     strMsg &= strailString
-                    SetLvText("Sending  " & strNo)
+                    SetStatusText("Sending  " & strNo)
                     ' lvwInd is the LstOutbox row of the current record. It advances only after a
                     ' send attempt.
                     SetLvOutbox("Sending..", lvwInd)
@@ -250,8 +250,8 @@ GotoLast1:
             End If
             If bAbort Then
                 msgOperation = ""
-                lpState(0, 0, 0)
-                SetLvText("")
+                lpState(0, ProgressBarStyle.Blocks, 0)
+                SetStatusText("")
                 lpSendOutED(True)
                 reader.Close()
                 Cmd.Dispose()
@@ -262,8 +262,8 @@ GotoLast1:
                 Exit Sub
             End If
             msgOperation = ""
-            lpState(0, 0, 0)
-            SetLvText("")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("")
             lpSendOutED(True)
             reader.Close()
             Cmd.Dispose()
@@ -272,8 +272,8 @@ GotoLast1:
             MsgBox("Completed.", MsgBoxStyle.Information, strAppTitle)
         Catch ex As Exception
             msgOperation = ""
-            lpState(0, 0, 0)
-            SetLvText("")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("")
             lpSendOutED(True)
             threadOutbox.Abort()
         End Try
@@ -303,8 +303,8 @@ GotoLast1:
         ' Button2 makes No the default, so pressing Enter does not abort.
         If MessageBox.Show("Do you want to abort sending message(s).?", "Abort", MessageBoxButtons.YesNo, MessageBoxIcon.Stop, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         lpSendOutED(True) ' enb/disb buttons
-        lpState(0, 1, 0) ' to show red image
-        SetLvText("Sending aborted.") ' update listview
+        lpState(0, ProgressBarStyle.Continuous, 0) ' to show red image
+        SetStatusText("Sending aborted.") ' update listview
         threadOutbox.Abort()
         MsgBox("Sending aborted.", MsgBoxStyle.Critical)
         ' Rows already sent have STATUS TRUE, so the reload shows only what is still pending.
@@ -373,11 +373,11 @@ GotoLast1:
     ''' </summary>
     Private Sub tsbtndySendOutbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtndySendOutbox.Click
 
-        Dim dlm As New OleDbCommand
+        Dim Cmd As New OleDbCommand
         Dim vt As String
         Dim vtt As String
         Dim dateDt As Date = Date.Now
-        Dim dtNo As Integer
+        Dim IndxEnd As Integer
         Dim strSQL As String
         Dim IndxOcc As Integer
         Dim IndxCur As Integer
@@ -427,8 +427,8 @@ GotoLast1:
 
                     While IndxOcc
                         IndxOcc = InStr(1, str, "»")
-                        dtNo = InStr(IndxOcc + 1, str, "»") ' find the next occurance
-                        tstr = Mid(str, IndxOcc, (dtNo - IndxOcc + 1))
+                        IndxEnd = InStr(IndxOcc + 1, str, "»") ' find the next occurance
+                        tstr = Mid(str, IndxOcc, (IndxEnd - IndxOcc + 1))
                         rstr = Replace(tstr, "»", "") ' extracting the occurance
                         ' Val turns a non-numeric placeholder into column 0.
                         strColData = lfGetColData(Val(rstr), IndxCur) ' taking text from corresponding column
@@ -436,7 +436,7 @@ GotoLast1:
                         IndxOcc = InStr(1, str, "»")
                         ' An opening » with no closing » ends the whole handler. No message box is
                         ' shown and no later row is queued.
-                        If dtNo = 0 Then
+                        If IndxEnd = 0 Then
                             Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
@@ -450,13 +450,13 @@ GotoLast1:
                             "(DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS,OPTION1) " & _
                             "VALUES ('" & dateDt.ToString(vt) & "','" & dateDt.ToString(vtt) & "','" & _
                             "Dynamic SMS" & "',?,?,FALSE,'Outbox'" & ")"
-                    dlm = New OleDbCommand(strSQL, Cnn)
-                    dlm.Parameters.AddWithValue("@MOBILENO", strM)
-                    dlm.Parameters.AddWithValue("@MESSAGE", strTemp)
-                    dlm.ExecuteNonQuery()
+                    Cmd = New OleDbCommand(strSQL, Cnn)
+                    Cmd.Parameters.AddWithValue("@MOBILENO", strM)
+                    Cmd.Parameters.AddWithValue("@MESSAGE", strTemp)
+                    Cmd.ExecuteNonQuery()
                 End If
             Next
-            dlm.Dispose()
+            Cmd.Dispose()
             lvXls.Items.Clear()
             cmbColumns.SelectedIndex = -1
             SetTrvNode(lfOutBoxCnt())

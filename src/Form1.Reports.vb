@@ -319,26 +319,26 @@ Partial Public Class Form1
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
-            SetLvText("Please wait...")
+            SetStatusText("Please wait...")
             ApplnExcel = New Excel.ApplicationClass
             Dim oBook As Excel.Workbook
             Dim oSheet As Excel.Worksheet
-            Dim cell1 As Excel.Range
-            Dim cell2 As Excel.Range
-            Dim cell3 As Excel.Range
-            Dim cell4 As Excel.Range
+            Dim colA As Excel.Range
+            Dim colB As Excel.Range
+            Dim colC As Excel.Range
+            Dim colD As Excel.Range
             oBook = ApplnExcel.Workbooks.Add
             oSheet = oBook.ActiveSheet
 
             ' Widths for the number, date and time, mobile and message columns.
-            cell1 = oSheet.Columns("A:A")
-            cell2 = oSheet.Columns("B:B")
-            cell3 = oSheet.Columns("C:C")
-            cell4 = oSheet.Columns("D:D")
-            cell1.ColumnWidth = 5
-            cell2.ColumnWidth = 22
-            cell3.ColumnWidth = 15
-            cell4.ColumnWidth = 100
+            colA = oSheet.Columns("A:A")
+            colB = oSheet.Columns("B:B")
+            colC = oSheet.Columns("C:C")
+            colD = oSheet.Columns("D:D")
+            colA.ColumnWidth = 5
+            colB.ColumnWidth = 22
+            colC.ColumnWidth = 15
+            colD.ColumnWidth = 100
             For i = 0 To lv1.Columns.Count - 1
                 ' Excel cells are 1-based. The headers go in row 1 and list row i goes in row i +
                 ' 2.
@@ -349,7 +349,7 @@ Partial Public Class Form1
             ' The progress bar runs over one step per list row.
             statusPbar.Maximum = iTotal
             For i = 0 To iTotal - 1
-                lpState(i, 1, 25)
+                lpState(i, ProgressBarStyle.Continuous, 25)
                 For j = 0 To lv1.Items(i).SubItems.Count - 1
                     oSheet.Cells(i + 2, j + 1) = Trim(lv1.Items(i).SubItems(j).Text)
                 Next
@@ -357,8 +357,8 @@ Partial Public Class Form1
             ApplnExcel.Visible = True
             dlg.Filter = "Excel Files (*.xlsx)|*.xlsx"
             dlg.FilterIndex = 1
-            SetLvText("")
-            lpState(0, 0, 0)
+            SetStatusText("")
+            lpState(0, ProgressBarStyle.Blocks, 0)
 
             ApplnExcel = Nothing
             oBook = Nothing
@@ -374,7 +374,7 @@ Partial Public Class Form1
     ''' Like lpgrpmsgRpt, but with no date filter, so every matching row is listed. Resend is
     ''' enabled only when rows exist, and abort always ends disabled.
     ''' </summary>
-    Sub lpgrpmsgRpt1(ByVal Ctrl As System.Windows.Forms.ListView, ByVal Sentstatus As Integer)
+    Sub lpgrpmsgRetry(ByVal Ctrl As System.Windows.Forms.ListView, ByVal Sentstatus As Integer)
         Dim n As Integer
         Dim sSql As String = ""
         Dim i, Item As New ListViewItem

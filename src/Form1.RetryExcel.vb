@@ -41,13 +41,13 @@ Partial Public Class Form1
         End If
 
 
-        t3 = New Threading.Thread(AddressOf lpRSendGrp)
+        tRetry = New Threading.Thread(AddressOf lpRSendGrp)
         ' As a background thread, the worker does not keep the process alive when the form closes.
-        t3.IsBackground = True
+        tRetry.IsBackground = True
         ' bAbort is reset before the thread starts, so an abort left over from an earlier run cannot
         ' end this one.
         bAbort = False
-        t3.Start()
+        tRetry.Start()
     End Sub
     'resend failed msg procedure
     Public Sub lpRSendGrp()
@@ -58,16 +58,16 @@ Partial Public Class Form1
             lpCtrlED(True, "S")
             lpRSendED(False)
             lpRAbortED(True)
-            Call lpState(0, 2, 20)
+            Call lpState(0, ProgressBarStyle.Marquee, 20)
 
-            SetLvText(("Preparing to send.."))
+            SetStatusText(("Preparing to send.."))
             GetSMSProperties()
             Call DBCon()
             Dim mCmd As New OleDbCommand("SELECT RNO,MOBILENO,MESSAGE FROM GROUPMSG WHERE STATUS=FALSE AND ISNULL(OPTION1) ORDER BY RNO", Cnn)
             Dim mDr As OleDbDataReader = mCmd.ExecuteReader()
 
             If mDr.HasRows Then
-                Call lpState(0, 2, 20)
+                Call lpState(0, ProgressBarStyle.Marquee, 20)
                 While mDr.Read()
                     ' The abort flag is checked only between rows, so a message already being sent
                     ' finishes before the loop stops.
@@ -75,7 +75,7 @@ Partial Public Class Form1
                         GoTo canWhile
                     End If
                     mobno = mDr("mobileno")
-                    SetLvText(("Sending  " & mobno))
+                    SetStatusText(("Sending  " & mobno))
                     SetLvRetry(("Sending.."), lvwInd)
 
                     ' Sends are spaced one second apart, so a run of 30 rows takes at least 30
@@ -111,8 +111,8 @@ canWhile:
 
             ' bAbort is cleared here so that the next retry does not stop at once on a stale abort.
             If bAbort = True Then
-                lpState(0, 0, 0)
-                SetLvText(("")) 'clear status
+                lpState(0, ProgressBarStyle.Blocks, 0)
+                SetStatusText(("")) 'clear status
                 lpRSendED(True)
                 lpCtrlED(True, "")
                 SetlvWReset() 'reset listview
@@ -121,40 +121,40 @@ canWhile:
                 Exit Sub
             End If
 
-            lpState(0, 0, 0)
-            SetLvText(("")) 'clear status
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText(("")) 'clear status
             lpRSendED(True)
             lpCtrlED(True, "")
 
 
             MsgBox("Completed.", MsgBoxStyle.Information, strAppTitle)
             SetlvWReset() 'reset listview
-            lpgrpmsgRpt1(lvR, 1)
+            lpgrpmsgRetry(lvR, 1)
         Catch ex As Exception
-            lpState(0, 0, 0)
-            SetLvText(("")) 'clear status
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText(("")) 'clear status
             lpRSendED(True)
             lpCtrlED(True, "")
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
-            t3.Abort()
+            tRetry.Abort()
         End Try
     End Sub
     ''' <summary>
-    ''' Sub-item 4 is the status column of lvR. lcnt must be an existing row index.
+    ''' Sub-item 4 is the status column of lvR. iRow must be an existing row index.
     ''' </summary>
-    Private Sub SetLvRetry(ByVal stext As String, ByVal lcnt As Integer)
+    Private Sub SetLvRetry(ByVal stext As String, ByVal iRow As Integer)
         If lvR.InvokeRequired Then
-            lvR.Invoke(New Action(Of String, Integer)(AddressOf SetLvRetry), New Object() {stext, lcnt})
+            lvR.Invoke(New Action(Of String, Integer)(AddressOf SetLvRetry), New Object() {stext, iRow})
         Else
-            lvR.Items(lcnt).SubItems(4).Text = stext
+            lvR.Items(iRow).SubItems(4).Text = stext
 
         End If
     End Sub
-    Private Sub SetLvRetryState(ByVal stext As String, ByVal lcnt As Integer)
+    Private Sub SetLvRetryState(ByVal stext As String, ByVal iRow As Integer)
         If lvR.InvokeRequired Then
-            lvR.Invoke(New Action(Of String, Integer)(AddressOf SetLvRetryState), New Object() {stext, lcnt})
+            lvR.Invoke(New Action(Of String, Integer)(AddressOf SetLvRetryState), New Object() {stext, iRow})
         Else
-            lvR.Items(lcnt).SubItems(4).Text = stext
+            lvR.Items(iRow).SubItems(4).Text = stext
         End If
     End Sub
     ''' <summary>
@@ -261,11 +261,11 @@ canWhile:
 
             lvXls.Items.Clear()
 
-            SetLvText("Loading file...")
+            SetStatusText("Loading file...")
             ImportExcel(strFileName)
-            SetLvText(" ")
+            SetStatusText(" ")
         End If
-        SetLvText("") 'Empty
+        SetStatusText("") 'Empty
 
     End Sub
 
@@ -388,7 +388,7 @@ canWhile:
             ' Every imported row starts checked.
             lvm.Checked = True
         Next
-        lpState(0, 0, 0)
+        lpState(0, ProgressBarStyle.Blocks, 0)
         'Close Excel and release the application
 
         oXL.Quit()
@@ -432,7 +432,7 @@ canWhile:
         Dim intpos As Integer
         Dim intpos2 As Integer
         Dim strx As String
-        Dim strcolval As String
+        Dim strcolno As String
         If chkPreview.Checked = True Then
             Dim str1 As String
             str1 = txtDynamicMsg.Text
@@ -446,8 +446,8 @@ canWhile:
                 intpos = InStr(1, str1, "»")
                 intpos2 = InStr(intpos + 1, str1, "»")
                 strx = Mid$(str1, intpos, intpos2 - intpos + 1)
-                strcolval = Replace(strx, "»", "")
-                str1 = Replace(str1, "»" & strcolval & "»", lfGetColData(Val(strcolval), Val(txtSRow.Text) - 1))
+                strcolno = Replace(strx, "»", "")
+                str1 = Replace(str1, "»" & strcolno & "»", lfGetColData(Val(strcolno), Val(txtSRow.Text) - 1))
                 intpos = InStr(1, str1, "»")
                 If intpos2 = 0 Then
                     Me.Cursor = Cursors.Default
@@ -559,7 +559,7 @@ ErrHandler:
         Dim intpos As Integer
         Dim intpos2 As Integer
         Dim strx As String
-        Dim strcolval As String
+        Dim strcolno As String
         If txtDynamicMsg.Text = "Type your message here!" Then
             Exit Sub
         End If
@@ -574,8 +574,8 @@ ErrHandler:
                 intpos = InStr(1, str1, "»")
                 intpos2 = InStr(intpos + 1, str1, "»")
                 strx = Mid$(str1, intpos, intpos2 - intpos + 1)
-                strcolval = Replace(strx, "»", "")
-                str1 = Replace(str1, "»" & strcolval & "»", lfGetColData(Val(strcolval), Val(txtSRow.Text) - 1))
+                strcolno = Replace(strx, "»", "")
+                str1 = Replace(str1, "»" & strcolno & "»", lfGetColData(Val(strcolno), Val(txtSRow.Text) - 1))
                 intpos = InStr(1, str1, "»")
                 If intpos2 = 0 Then
                     Me.Cursor = Cursors.Default
@@ -618,13 +618,13 @@ ErrHandler:
     End Sub
 
     ''' <summary>
-    ''' Only digits and backspace (Chr(8)) get through. Char.IsNumber also lets through other
+    ''' Only digits and backspace (ControlChars.Back) get through. Char.IsNumber also lets through other
     ''' Unicode numeric characters.
     ''' </summary>
     Private Sub txtSRow_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSRow.KeyPress
         If Char.IsNumber(e.KeyChar) Then
             e.Handled = False
-        ElseIf e.KeyChar = Chr(8) Then
+        ElseIf e.KeyChar = ControlChars.Back Then
             e.Handled = False
         Else
             e.Handled = True
@@ -634,7 +634,7 @@ ErrHandler:
     Private Sub txtERow_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtERow.KeyPress
         If Char.IsNumber(e.KeyChar) Then
             e.Handled = False
-        ElseIf e.KeyChar = Chr(8) Then
+        ElseIf e.KeyChar = ControlChars.Back Then
             e.Handled = False
         Else
             e.Handled = True

@@ -73,26 +73,26 @@ Partial Public Class Form1
 
         If optGroups.Checked = True Then
 
-            t1 = New Thread(AddressOf lpSendGrp)
-            t1.IsBackground = True
+            tGroup = New Thread(AddressOf lpSendGrp)
+            tGroup.IsBackground = True
             ' bAbort is cleared before Start so the new worker does not see an earlier abort.
             bAbort = False
             ' SelectedItem may be Nothing; lpSendGrp then queries with an empty category.
-            t1.Start(cmbCntGroup.SelectedItem)
+            tGroup.Start(cmbCntGroup.SelectedItem)
 
         Else
             If tsbtnFlash.Checked Then
                 lploadSimple()
-                t2 = New Thread(AddressOf lpSendFlash)
-                t2.IsBackground = True
+                tNumbers = New Thread(AddressOf lpSendFlash)
+                tNumbers.IsBackground = True
                 bAbort = False
-                t2.Start(txtSMSRecipients.Text)
+                tNumbers.Start(txtSMSRecipients.Text)
             Else
                 lploadSimple()
-                t2 = New Thread(AddressOf lpSendSimple)
-                t2.IsBackground = True
+                tNumbers = New Thread(AddressOf lpSendSimple)
+                tNumbers.IsBackground = True
                 bAbort = False
-                t2.Start(txtSMSRecipients.Text)
+                tNumbers.Start(txtSMSRecipients.Text)
             End If
         End If
     End Sub
@@ -338,11 +338,11 @@ Partial Public Class Form1
         ' Requires at least five entries in cmbBaudrate.
         cmbBaudrate.SelectedIndex = 4
     End Sub
-    Private Sub SetLvText(ByVal stext As String)
+    Private Sub SetStatusText(ByVal stext As String)
 
         If statusStrip.InvokeRequired Then
 
-            statusStrip.Invoke(New Action(Of String)(AddressOf Me.SetLvText), New Object() {stext})
+            statusStrip.Invoke(New Action(Of String)(AddressOf Me.SetStatusText), New Object() {stext})
 
         Else
 
@@ -350,16 +350,15 @@ Partial Public Class Form1
 
         End If
     End Sub
-    Private Sub lpState(ByVal lvalue As Integer, ByVal lStyle As Byte, ByVal lSpeed As Byte)
+    Private Sub lpState(ByVal lvalue As Integer, ByVal lStyle As ProgressBarStyle, ByVal lSpeed As Byte)
 
         If statusStrip.InvokeRequired Then
 
-            statusStrip.Invoke(New Action(Of Integer, Byte, Byte)(AddressOf Me.lpState), lvalue, lStyle, lSpeed)
+            statusStrip.Invoke(New Action(Of Integer, ProgressBarStyle, Byte)(AddressOf Me.lpState), lvalue, lStyle, lSpeed)
 
         Else
 
             statusPbar.Value = lvalue
-            ' lStyle is taken as a ProgressBarStyle: 2 is Marquee and 0 is Blocks.
             statusPbar.Style = lStyle
             statusPbar.MarqueeAnimationSpeed = lSpeed
 
@@ -535,53 +534,53 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub SetLvSuccess2(ByVal stext As String, ByVal lcnt As Integer)
+    Private Sub SetLvSuccess2(ByVal stext As String, ByVal iRow As Integer)
 
         If lvwStatus.InvokeRequired Then
 
-            lvwStatus.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvSuccess2), New Object() {stext, lcnt})
+            lvwStatus.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvSuccess2), New Object() {stext, iRow})
 
         Else
-            lvwStatus.Items(lcnt).SubItems.Add(stext)
+            lvwStatus.Items(iRow).SubItems.Add(stext)
 
         End If
     End Sub
-    Private Sub SetLvSuccess3(ByVal stext As String, ByVal lcnt As Integer)
+    Private Sub SetLvSuccess3(ByVal stext As String, ByVal iRow As Integer)
 
         If lvwStatus.InvokeRequired Then
 
-            lvwStatus.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvSuccess3), New Object() {stext, lcnt})
+            lvwStatus.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvSuccess3), New Object() {stext, iRow})
 
         Else
 
             ' The row must already have a third column, added by SetLvSuccess2.
-            lvwStatus.Items(lcnt).SubItems(2).Text = stext
+            lvwStatus.Items(iRow).SubItems(2).Text = stext
 
         End If
     End Sub
-    Private Sub SetLvOutbox(ByVal stext As String, ByVal lcnt As Integer)
+    Private Sub SetLvOutbox(ByVal stext As String, ByVal iRow As Integer)
 
         If LstOutbox.InvokeRequired Then
 
-            LstOutbox.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvOutbox), New Object() {stext, lcnt})
+            LstOutbox.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvOutbox), New Object() {stext, iRow})
 
         Else
 
             ' Outbox rows must have at least five columns.
-            LstOutbox.Items(lcnt).SubItems(4).Text = stext
+            LstOutbox.Items(iRow).SubItems(4).Text = stext
 
         End If
     End Sub
-    Private Sub SetLvDynamicStatus(ByVal stext As String, ByVal lcnt As Integer)
+    Private Sub SetLvDynamicStatus(ByVal stext As String, ByVal iRow As Integer)
 
         If lvXls.InvokeRequired Then
 
-            lvXls.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvDynamicStatus), New Object() {stext, lcnt})
+            lvXls.Invoke(New Action(Of String, Integer)(AddressOf Me.SetLvDynamicStatus), New Object() {stext, iRow})
 
         Else
 
             ' Appends to the first column with a space instead of replacing it.
-            lvXls.Items(lcnt).SubItems(0).Text = lvXls.Items(lcnt).SubItems(0).Text & " " & stext
+            lvXls.Items(iRow).SubItems(0).Text = lvXls.Items(iRow).SubItems(0).Text & " " & stext
 
         End If
     End Sub
@@ -634,8 +633,8 @@ Partial Public Class Form1
         Try
             lpCtrlED(False, "S")
             lpSendED(False)
-            lpState(0, 2, 20)
-            SetLvText("Preparing to send..")
+            lpState(0, ProgressBarStyle.Marquee, 20)
+            SetStatusText("Preparing to send..")
             GetSMSProperties()
 
             DBCon()
@@ -644,7 +643,7 @@ Partial Public Class Form1
             lCmd.Parameters.AddWithValue("?", If(lsCate, ""))
             lReader = lCmd.ExecuteReader
             If lReader.HasRows Then
-                lpState(0, 2, 20)
+                lpState(0, ProgressBarStyle.Marquee, 20)
                 While lReader.Read
 
                     ' bAbort is the abort flag and is checked once per contact, so an abort takes
@@ -656,7 +655,7 @@ Partial Public Class Form1
 
 
                     lsPhone = lReader("mobileno")
-                    SetLvText("Sending  " & lsPhone)
+                    SetStatusText("Sending  " & lsPhone)
                     ' SetLvSuccess2 adds the status as the third column (index 2); SetLvSuccess3
                     ' below then overwrites that same cell.
                     SetLvSuccess2("Sending..", lvwInd)
@@ -697,8 +696,8 @@ lpByPass:
             ' visible. bAbort is cleared so the next send does not stop at once.
             If bAbort Then
 
-                lpState(0, 0, 0)
-                SetLvText("")
+                lpState(0, ProgressBarStyle.Blocks, 0)
+                SetStatusText("")
                 lpSendED(True)
                 lpCtrlED(True, "")
                 MsgBox("Sending aborted.", MsgBoxStyle.Information, strAppTitle)
@@ -706,8 +705,8 @@ lpByPass:
                 Return
             End If
 
-            lpState(0, 0, 0)
-            SetLvText("Finish sending.")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("Finish sending.")
             lpSendED(True)
             ' After a full run the list and the group are reset, which also leaves the status rows
             ' empty.
@@ -715,19 +714,19 @@ lpByPass:
             SetcmbReset()
             lpCtrlED(True, "")
             MsgBox("Completed.", MsgBoxStyle.Information, strAppTitle)
-            SetLvText("")
+            SetStatusText("")
 
             lReader.Close()
             lCmd.Dispose()
 
 
         Catch ex As Exception
-            lpState(0, 0, 0)
-            SetLvText("")
+            lpState(0, ProgressBarStyle.Blocks, 0)
+            SetStatusText("")
             lpSendED(True)
             lpCtrlED(True, "")
             MsgBox(ex.Message, MsgBoxStyle.Critical, strAppTitle)
-            t1.Abort()
+            tGroup.Abort()
         End Try
 
     End Sub

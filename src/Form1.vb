@@ -64,9 +64,9 @@ Partial Public Class Form1
     ''' Invoke or BeginInvoke. A Thread that has finished cannot be started again, so each run needs
     ''' a new instance assigned here.
     ''' </summary>
-    Private t1 As Thread
-    Private t2 As Thread
-    Private t3 As Thread
+    Private tGroup As Thread
+    Private tNumbers As Thread
+    Private tRetry As Thread
     Private tSignal As Thread
     Private tDynamic As Thread
     Private threadOutbox As Thread
