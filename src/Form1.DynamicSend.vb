@@ -236,11 +236,6 @@ Partial Public Class Form1
         Integer.TryParse(cmbColumns.Text, icol)
         Dim vmob, s2, vmsg, vid As String
         Dim vdat As DateTime = DateTime.Now
-        Dim Dt, Tm As String
-        ' "d" and "T" are the .NET short-date and long-time patterns. Their output is passed as
-        ' parameters, which the database reads in the current culture.
-        Dt = "d"
-        Tm = "T"
         Call DBCon()
         Cmd = New OleDb.OleDbCommand("DELETE FROM DYNAMICMESSAGES", Cnn)
         Cmd.ExecuteNonQuery()
@@ -278,8 +273,10 @@ Partial Public Class Form1
                     ' OleDb binds ? by position and ignores parameter names. The AddWithValue calls
                     ' must stay in DT, TM, MOBILENO, MESSAGE order.
                     Cmd = New OleDb.OleDbCommand("INSERT INTO DYNAMICMESSAGES(DT,TM,MOBILENO,MESSAGE) VALUES (?,?,?,?)", Cnn)
-                    Cmd.Parameters.AddWithValue("@DT", vdat.ToString(Dt))
-                    Cmd.Parameters.AddWithValue("@TM", vdat.ToString(Tm))
+                    ' "d" and "T" are the .NET short-date and long-time patterns. Their output is passed as
+                    ' parameters, which the database reads in the current culture.
+                    Cmd.Parameters.AddWithValue("@DT", vdat.ToString("d"))
+                    Cmd.Parameters.AddWithValue("@TM", vdat.ToString("T"))
                     Cmd.Parameters.AddWithValue("@MOBILENO", vmob)
                     Cmd.Parameters.AddWithValue("@MESSAGE", sStoredMsg)
                     Cmd.ExecuteNonQuery()

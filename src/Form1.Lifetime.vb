@@ -53,6 +53,4 @@ Partial Public Class Form1
             MyBase.Dispose(disposing)
         End Try
     End Sub
-
-    'Required by the Windows Form Designer
 End Class

@@ -374,8 +374,6 @@ GotoLast1:
     Private Sub tsbtndySendOutbox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtndySendOutbox.Click
 
         Dim Cmd As New OleDbCommand
-        Dim vt As String
-        Dim vtt As String
         Dim dateDt As Date = Date.Now
         Dim IndxEnd As Integer
         Dim strSQL As String
@@ -410,7 +408,6 @@ GotoLast1:
             Exit Sub
         End If
 
-        vt = "d" : vtt = "T"
         Dim mobCol As Integer
         Try
 
@@ -448,7 +445,7 @@ GotoLast1:
                     strM = lvXls.Items(IndxCur).SubItems(mobCol).Text
                     strSQL = "INSERT INTO GROUPMSG " & _
                             "(DT,TM,CUSTOMERCATE,MOBILENO,MESSAGE,STATUS,OPTION1) " & _
-                            "VALUES ('" & dateDt.ToString(vt) & "','" & dateDt.ToString(vtt) & "','" & _
+                            "VALUES ('" & dateDt.ToString("d") & "','" & dateDt.ToString("T") & "','" & _
                             "Dynamic SMS" & "',?,?,FALSE,'Outbox'" & ")"
                     Cmd = New OleDbCommand(strSQL, Cnn)
                     Cmd.Parameters.AddWithValue("@MOBILENO", strM)

@@ -209,8 +209,6 @@ canWhile:
     Private Sub lpUPDgrpSMS(ByVal lidno As Integer)
         Dim Cmd As OleDbCommand          'Command object
         Dim dte As DateTime = DateTime.Now
-        Dim sdte As String = "d"
-        Dim stime As String = "T"
         Try
 
 
@@ -221,8 +219,8 @@ canWhile:
             Cmd = New OleDbCommand(sQuery, Cnn)
             ' DT and TM are stored as text in the current culture's short date ("d") and long time
             ' ("T") formats, not as date values.
-            Cmd.Parameters.AddWithValue("@DT", dte.ToString(sdte))
-            Cmd.Parameters.AddWithValue("@TM", dte.ToString(stime))
+            Cmd.Parameters.AddWithValue("@DT", dte.ToString("d"))
+            Cmd.Parameters.AddWithValue("@TM", dte.ToString("T"))
             Cmd.Parameters.AddWithValue("@RNO", lidno)
 
             Cmd.ExecuteNonQuery()
@@ -249,7 +247,6 @@ canWhile:
 
     Private Sub tsbtnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbtnBrowse.Click
         Dim openfile As New OpenFileDialog
-        Dim strFileName As String = ""
 
         openfile.Filter = "Excel Files (*.xls;*.xlsx)|*.xls;*.xlsx"
         openfile.FilterIndex = 3
@@ -257,12 +254,10 @@ canWhile:
 
         If openfile.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            strFileName = openfile.FileName
-
             lvXls.Items.Clear()
 
             SetStatusText("Loading file...")
-            ImportExcel(strFileName)
+            ImportExcel(openfile.FileName)
             SetStatusText(" ")
         End If
         SetStatusText("") 'Empty
@@ -503,10 +498,8 @@ ErrHandler:
         line = txtDynamicMsg.GetLineFromCharIndex(pos)
         ' Determine the column of the cursor position
         carpos = pos - txtDynamicMsg.GetFirstCharIndexFromLine(line)
-        Dim v1 As String
-        v1 = txtDynamicMsg.Text
         ' Any other header inserts that column's »n» placeholder into the message.
-        txtDynamicMsg.Text = v1.Insert(pos, "»" & e.Column.ToString & "»")
+        txtDynamicMsg.Text = txtDynamicMsg.Text.Insert(pos, "»" & e.Column.ToString & "»")
         txtDynamicMsg.SelectionStart = pos + 3
 
     End Sub

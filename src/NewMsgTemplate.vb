@@ -88,7 +88,7 @@ Public Class NewMsgTemplate
         Dim i, j As Integer
         Dim li As New ListViewItem
         Dim alert, strsql As String
-        Dim cb As OleDbCommand
+        Dim cmdEdit As OleDbCommand
         Dim ssql As String
         Dim dr As OleDbDataReader
         If CmbGroup.Text = "" Or Len(CmbGroup.Text) = 0 Then
@@ -161,7 +161,7 @@ Public Class NewMsgTemplate
                     txtMessage.Focus()
                 End If
                 If ssOperation = "E" Then
-                    cb = New OleDbCommand
+                    cmdEdit = New OleDbCommand
                     ' Flags a clash only when the template moves to a different group. If the
                     ' group is unchanged, the NOT IN subquery holds the old group and excludes it,
                     ' so editing in place never reports a duplicate.
@@ -170,16 +170,16 @@ Public Class NewMsgTemplate
                        "AND mESSAGECATEGORY NOT IN (SELECT mESSAGECATEGORY " & _
                                                 "FROM mESSAGEMASTER " & _
                                                 "WHERE mESSAGECATEGORY=?)"
-                    cb.CommandText = ssql
+                    cmdEdit.CommandText = ssql
                     ' OleDb binds ? placeholders by position and ignores these names, so the order
                     ' must stay name, new group, old group.
-                    cb.Parameters.AddWithValue("@mESSAGENAME", txtMessage.Text)
-                    cb.Parameters.AddWithValue("@mESSAGECATEGORY", CmbGroup.Text)
+                    cmdEdit.Parameters.AddWithValue("@mESSAGENAME", txtMessage.Text)
+                    cmdEdit.Parameters.AddWithValue("@mESSAGECATEGORY", CmbGroup.Text)
                     ' A Nothing global binds as an empty string.
-                    cb.Parameters.AddWithValue("@oLDCATEGORY", If(sSubitem, ""))
-                    cb.Connection = New OleDbConnection(sConnString)
-                    cb.Connection.Open()
-                    dr = cb.ExecuteReader
+                    cmdEdit.Parameters.AddWithValue("@oLDCATEGORY", If(sSubitem, ""))
+                    cmdEdit.Connection = New OleDbConnection(sConnString)
+                    cmdEdit.Connection.Open()
+                    dr = cmdEdit.ExecuteReader
                     If dr.HasRows Then
                         Me.Cursor = Cursors.Arrow
                         MsgBox("Template already exists in " & CmbGroup.Text & " group.", MsgBoxStyle.Information, strAppTitle)
@@ -187,12 +187,12 @@ Public Class NewMsgTemplate
                         CmbGroup.SelectionLength = Len(CmbGroup.Text)
                         CmbGroup.Focus()
                         dr.Close()
-                        cb.Connection.Close()
+                        cmdEdit.Connection.Close()
                         Exit Sub
                     End If
                     dr.Close()
-                    cb.Connection.Close()
-                    cb.Dispose()
+                    cmdEdit.Connection.Close()
+                    cmdEdit.Dispose()
                     strsql = "Select cATEGORY FROM mESSAGECATEGORYMASTER WHERE cATEGORY=?"
                     cmd = New OleDbCommand(strsql, Cnn)
                     cmd.Parameters.AddWithValue("@cATEGORY", CmbGroup.Text)
@@ -209,15 +209,15 @@ Public Class NewMsgTemplate
                              "mESSAGENAME=?,mESSAGECATEGORY=? "
 
                             strsql = strsql + "WHERE mESSAGECATEGORY=? AND mESSAGENAME=?"
-                            cb = New OleDbCommand(strsql, Cnn)
+                            cmdEdit = New OleDbCommand(strsql, Cnn)
                             ' The order must match SET then WHERE: new name, new group, old group,
                             ' old name.
-                            cb.Parameters.AddWithValue("@mESSAGENAME", txtMessage.Text)
-                            cb.Parameters.AddWithValue("@mESSAGECATEGORY", CmbGroup.Text)
-                            cb.Parameters.AddWithValue("@oLDCATEGORY", If(sSubitem, ""))
-                            cb.Parameters.AddWithValue("@oLDNAME", If(sItmname, ""))
-                            j = cb.ExecuteNonQuery()
-                            cb.Dispose()
+                            cmdEdit.Parameters.AddWithValue("@mESSAGENAME", txtMessage.Text)
+                            cmdEdit.Parameters.AddWithValue("@mESSAGECATEGORY", CmbGroup.Text)
+                            cmdEdit.Parameters.AddWithValue("@oLDCATEGORY", If(sSubitem, ""))
+                            cmdEdit.Parameters.AddWithValue("@oLDNAME", If(sItmname, ""))
+                            j = cmdEdit.ExecuteNonQuery()
+                            cmdEdit.Dispose()
                             Cnn.Close()
                             ' The template now sits in the new group, so the list is reloaded for
                             ' that group.
@@ -233,13 +233,13 @@ Public Class NewMsgTemplate
                          "mESSAGENAME=?,mESSAGECATEGORY=? "
 
                         strsql = strsql + "WHERE mESSAGECATEGORY=? AND mESSAGENAME=?"
-                        cb = New OleDbCommand(strsql, Cnn)
-                        cb.Parameters.AddWithValue("@mESSAGENAME", txtMessage.Text)
-                        cb.Parameters.AddWithValue("@mESSAGECATEGORY", CmbGroup.Text)
-                        cb.Parameters.AddWithValue("@oLDCATEGORY", If(sSubitem, ""))
-                        cb.Parameters.AddWithValue("@oLDNAME", If(sItmname, ""))
-                        j = cb.ExecuteNonQuery()
-                        cb.Dispose()
+                        cmdEdit = New OleDbCommand(strsql, Cnn)
+                        cmdEdit.Parameters.AddWithValue("@mESSAGENAME", txtMessage.Text)
+                        cmdEdit.Parameters.AddWithValue("@mESSAGECATEGORY", CmbGroup.Text)
+                        cmdEdit.Parameters.AddWithValue("@oLDCATEGORY", If(sSubitem, ""))
+                        cmdEdit.Parameters.AddWithValue("@oLDNAME", If(sItmname, ""))
+                        j = cmdEdit.ExecuteNonQuery()
+                        cmdEdit.Dispose()
                         Cnn.Close()
                         ' The group is unchanged here, so the list is reloaded for the original
                         ' group.
