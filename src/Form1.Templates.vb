@@ -375,12 +375,11 @@ Partial Public Class Form1
                     RecCat = lstMsg.Items(listCNT).SubItems(1).Text
 
                     Dim SQLString As String
-                    Dim MCAvl As Integer
                     SQLString = "Delete from mESSAGEMASTER where mESSAGENAME=? AND mESSAGECATEGORY=?"
                     SQLCommand = New OleDbCommand(SQLString, Cnn)
                     SQLCommand.Parameters.AddWithValue("?", RecIn)
                     SQLCommand.Parameters.AddWithValue("?", RecCat)
-                    MCAvl = SQLCommand.ExecuteNonQuery()
+                    SQLCommand.ExecuteNonQuery()
                     SQLCommand.Dispose()
                     itemCNT = itemCNT + 1
                 End If
@@ -521,7 +520,7 @@ Partial Public Class Form1
     End Sub
 
     Sub lpGrploadShortSMS()
-        Dim SQLJob As New ListViewItem
+        Dim lstItem As New ListViewItem
         Dim LvwItem As New ListViewItem
         Dim SQLCommand As New OleDbCommand
         Dim SQLCommandID As New OleDbCommand
